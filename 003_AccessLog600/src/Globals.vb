@@ -37,6 +37,7 @@ Module Globals
   Friend AppPath As String
   Friend AutoLoadRequest As Boolean
   Friend DBConnection As SqlConnection
+  Friend DBConString As String
   Friend DateType As Integer
   Friend DBLevel As String
   Friend DBList As SortedList

@@ -1,0 +1,35 @@
+Namespace AccessLog_60._0
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class dbaAccess
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'dbaAccess
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1024, 740)
+        Me.IsMdiContainer = True
+        Me.Name = "dbaAccess"
+        Me.Text = "Access Log"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
+End Namespace
