@@ -78,8 +78,6 @@ Namespace GrapeCity.ActiveReports
                 If TypeOf s Is GroupFooter Then footers.Add(CType(s, GroupFooter))
                 If TypeOf s Is Detail Then details.Add(CType(s, Detail))
             Next
-            ' The footer nearest the detail closes the innermost group.
-            footers.Reverse()
 
             Dim keys(headers.Count - 1) As String
             For i As Integer = 0 To rows.Count - 1
@@ -110,7 +108,8 @@ Namespace GrapeCity.ActiveReports
             EndPage()
         End Sub
 
-        ' Lays the footers of groups level..count-1, innermost first.
+        ' Lays the footers of groups level..count-1, innermost first; the footer nearest the detail
+        ' closes the innermost group.
         Private Sub CloseGroups(ByVal footers As List(Of GroupFooter), ByVal level As Integer, ByVal count As Integer)
             For k As Integer = count - 1 To level Step -1
                 If k < footers.Count Then Lay(footers(footers.Count - 1 - k))
