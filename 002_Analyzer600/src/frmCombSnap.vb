@@ -142,7 +142,6 @@ Public Class frmCombSnap
             fileOK = VerifyFile(InputReader, txtNbr)
             If fileOK = False Then
                 If My.Computer.FileSystem.DirectoryExists(OutFilePath) Then
-                Else
                     My.Computer.FileSystem.DeleteDirectory(OutFilePath, FileIO.DeleteDirectoryOption.DeleteAllContents)
                 End If
                 Exit For
@@ -235,6 +234,7 @@ Public Class frmCombSnap
                         & "Host, DB or Type different in file " & FileNames(txtNbr)
                         MessageBox.Show(msg)
                         VerifyFile = False
+                        NWFile.Close()
                         Exit Function
                     End If
                 End If
@@ -301,9 +301,8 @@ Public Class frmCombSnap
                 OutWriter.WriteLine(BaseLine)
             End If
         Loop
-        ' The 2,0 line that ended the loop has not yet been written, so it is written here. It
-        ' then serves as the first base comparison key.
-        OutWriter.WriteLine(BaseLine)
+        ' The 2,0 line that ended the loop is not written here: it serves as the first base
+        ' comparison key, and the merge writes it with its block.
         ' Skips section 1's lines up to its first 2,0 line without writing them, so only the
         ' base's leading lines reach the output.
         Do
@@ -317,8 +316,8 @@ Public Class frmCombSnap
 
         For I = 1 To Me.nbrNewFiles
             ' The first pass uses the readers already positioned above. Later passes copy base.txt
-            ' to base0.txt so the accumulated output can be read back while base.txt is reopened
-            ' for append.
+            ' to base0.txt so the accumulated output can be read back while base.txt is written
+            ' again from the start.
             If FirstBase = True Then
                 BaseReader.Close()
                 NewReader.Close()
@@ -329,26 +328,24 @@ Public Class frmCombSnap
                 My.Computer.FileSystem.CopyFile(BaseFileName, OutFilePath & "base0.txt", True)
                 BaseReader = My.Computer.FileSystem.OpenTextFileReader(OutFilePath & "base0.txt")
                 NewReader = My.Computer.FileSystem.OpenTextFileReader(Me.NewFiles(I))
-                OutWriter = My.Computer.FileSystem.OpenTextFileWriter(BaseFileName, True)
+                OutWriter = My.Computer.FileSystem.OpenTextFileWriter(BaseFileName, False)
                 Do
                     BaseLine = BaseReader.ReadLine
                     bItems = BaseLine.Split(",")
-                    If bItems(0) = "2" And bItems(1) = "0," Then
+                    If bItems(0) = "2" And bItems(1) = "0" Then
                         Exit Do
                     Else
                         OutWriter.WriteLine(BaseLine)
                     End If
                 Loop
 
-                ' Copies the next section's lines up to its first 2,0 line, which becomes that
-                ' section's first comparison key.
+                ' Skips the next section's lines up to its first 2,0 line, which becomes that
+                ' section's first comparison key; only the base keeps its header.
                 Do
                     NewLine = NewReader.ReadLine
                     nItems = NewLine.Split(",")
                     If nItems(0) = "2" And nItems(1) = "0" Then
                         Exit Do
-                    Else
-                        OutWriter.WriteLine(NewLine)
                     End If
                 Loop
             Else
@@ -373,6 +370,7 @@ Public Class frmCombSnap
                     Do
                         If (nItems(0) = "2" Or nItems(0) = "3") Then
                             If NewReader.Peek = -1 Then
+                                OutWriter.WriteLine(NewLine)
                                 atEnd2 = True
                                 Exit Do
                             End If
@@ -391,8 +389,9 @@ Public Class frmCombSnap
                     ' Walks the base side the same way, writing lines until the next 2,0 line. It
                     ' sets atEnd1 at end of stream or when the test fails.
                     Do
-                        If (bItems(1) = "2" Or bItems(1) = "3") Then
+                        If (bItems(0) = "2" Or bItems(0) = "3") Then
                             If BaseReader.Peek = -1 Then
+                                OutWriter.WriteLine(BaseLine)
                                 atEnd1 = True
                                 Exit Do
                             End If
@@ -424,8 +423,9 @@ Public Class frmCombSnap
             ' drained, followed by any base lines left.
             If atEnd1 = True And atEnd2 = False Then
                 Do
-                    If (nItems(0) = "2" Or nItems(0) = "3") And NewReader.Peek <> -1 Then
+                    If (nItems(0) = "2" Or nItems(0) = "3") Then
                         OutWriter.WriteLine(NewLine)
+                        If NewReader.Peek = -1 Then Exit Do
                         NewLine = NewReader.ReadLine
                         nItems = NewLine.Split(",")
                     Else

@@ -360,6 +360,30 @@ Public Class frmParameter04
                 'Include/Exclude Structures and Types is common to these commands
                 'so we print their output once here
 
+                ' The database name and the type list are checked before any line is written, so a
+                ' command corrected after a message is not written twice.
+                'first build database name 
+                pstring2 = txtDBName.Text.ToUpper        'forced UPPERCASE
+
+                ' Only this group of types rejects an empty database name.
+                If pstring2 = "" Then
+                    'alert user they did not input a db name
+                    MessageBox.Show("You must enter a Database Title")
+                    Return False
+                End If
+
+                If ckTypesExcl.Checked = True Or ckTypesIncl.Checked = True Then
+                    ' The type list comes from the shared ParamTypesList, not from any control on
+                    ' this form.
+                    If ParamTypesList = "" Then                         'Include/Exclude Types
+                        pstring1 = "You have indicated you want to include or exclude structure types" & vbCrLf & _
+                            "However, you have not created a structure type list"
+                        MessageBox.Show(pstring1, "No Structure Type List", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+
+                        Return False
+                    End If
+                End If
+
                 'Include/Exclude Structure
                 If ckStrExcl.Checked = True Or ckStrIncl.Checked = True Then
                     'if user has checked STR INCL or STR EXCL, then txtStructList displays
@@ -387,16 +411,6 @@ Public Class frmParameter04
 
                 If ckTypesExcl.Checked = True Or ckTypesIncl.Checked = True Then
 
-                    ' The type list comes from the shared ParamTypesList, not from any control on
-                    ' this form.
-                    If ParamTypesList = "" Then                         'Include/Exclude Types
-                        pstring1 = "You have indicated you want to include or exclude structure types" & vbCrLf & _
-                            "However, you have not created a structure type list"
-                        MessageBox.Show(pstring1, "No Structure Type List", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-
-                        Return False
-                    End If
-
                     If ckTypesIncl.Checked = True Then
                         pstring1 = "RESTRICT TO "
                     ElseIf ckTypesExcl.Checked = True Then
@@ -407,16 +421,6 @@ Public Class frmParameter04
                 End If
 
                 'BUILD COMMAND
-
-                'first build database name 
-                pstring2 = txtDBName.Text.ToUpper        'forced UPPERCASE
-
-                ' Only this group of types rejects an empty database name.
-                If pstring2 = "" Then
-                    'alert user they did not input a db name
-                    MessageBox.Show("You must enter a Database Title")
-                    Return False
-                End If
 
                 'then, build AT entry
                 If rbNow.Checked = True Then

@@ -1,0 +1,11 @@
+''' <summary>
+''' Blocksize calculator for sets.
+''' Shell: the form its callers open. The screen itself is still to be written.
+''' </summary>
+Public Class frmBlocksizeSet
+
+    Private Sub frmBlocksizeSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Location = InitPoint
+    End Sub
+
+End Class

@@ -1,0 +1,11 @@
+''' <summary>
+''' Deletes chosen snapshots of a database.
+''' Shell: the form its callers open. The screen itself is still to be written.
+''' </summary>
+Public Class frmDeleteSnapshots
+
+    Private Sub frmDeleteSnapshots_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Location = InitPoint
+    End Sub
+
+End Class

@@ -1,0 +1,11 @@
+''' <summary>
+''' Shows the progress of MultiFileLoadStart.
+''' Shell: the form its callers open. The screen itself is still to be written.
+''' </summary>
+Public Class frmLoadMultiple
+
+    Private Sub frmLoadMultiple_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Location = InitPoint
+    End Sub
+
+End Class

@@ -1,0 +1,11 @@
+''' <summary>
+''' Shows one data set of the chosen snapshots.
+''' Shell: the form its callers open. The screen itself is still to be written.
+''' </summary>
+Public Class frmViewDS
+
+    Private Sub frmViewDS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Location = InitPoint
+    End Sub
+
+End Class
