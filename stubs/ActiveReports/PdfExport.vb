@@ -30,7 +30,13 @@ Namespace GrapeCity.ActiveReports.Export.Pdf.Section
                                 Dim fmt As XStringFormat = XStringFormats.TopLeft
                                 If it.Align = StringAlignment.Center Then fmt = XStringFormats.TopCenter
                                 If it.Align = StringAlignment.Far Then fmt = XStringFormats.TopRight
-                                g.DrawString(it.Text, New XFont("DejaVu Sans", it.Size, fs), XBrushes.Black, New XRect(it.X * 72, it.Y * 72, it.W * 72, it.H * 72), fmt)
+                                Dim f As New XFont("DejaVu Sans", it.Size, fs)
+                                Dim size As Single
+                                Dim lines As List(Of String) = it.Fit(Function(t) g.MeasureString(t, f).Width, size)
+                                f = New XFont("DejaVu Sans", size, fs)
+                                For i As Integer = 0 To lines.Count - 1
+                                    g.DrawString(lines(i), f, XBrushes.Black, New XRect(it.X * 72, it.Y * 72 + i * size * 1.2, it.W * 72, size * 1.2), fmt)
+                                Next
                             End If
                         Next
                     End Using

@@ -45,10 +45,17 @@ Namespace GrapeCity.ActiveReports.Document.Section
                     End Using
                 Else
                     Dim fs As FontStyle = If(it.Bold, FontStyle.Bold, FontStyle.Regular) Or If(it.Italic, FontStyle.Italic, FontStyle.Regular)
-                    Using f As New Font(FontFamily.GenericSansSerif, it.Size, fs, GraphicsUnit.World),
+                    Dim size As Single
+                    Dim lines As List(Of String)
+                    Using f As New Font(FontFamily.GenericSansSerif, it.Size, fs, GraphicsUnit.World)
+                        lines = it.Fit(Function(t) g.MeasureString(t, f, PointF.Empty, StringFormat.GenericTypographic).Width, size)
+                    End Using
+                    Using f As New Font(FontFamily.GenericSansSerif, size, fs, GraphicsUnit.World),
                           sf As New StringFormat(StringFormatFlags.NoWrap Or StringFormatFlags.NoClip)
                         sf.Alignment = it.Align
-                        g.DrawString(it.Text, f, Brushes.Black, New RectangleF(it.X * 72, it.Y * 72, it.W * 72, it.H * 72), sf)
+                        For i As Integer = 0 To lines.Count - 1
+                            g.DrawString(lines(i), f, Brushes.Black, New RectangleF(it.X * 72, it.Y * 72 + i * size * 1.2F, it.W * 72, size * 1.2F), sf)
+                        Next
                     End Using
                 End If
             Next
@@ -63,6 +70,38 @@ Namespace GrapeCity.ActiveReports.Document.Section
         Friend Size As Single = 10
         Friend Bold, Italic As Boolean
         Friend Align As StringAlignment = StringAlignment.Near
+
+        ''' <summary>
+        ''' Splits the text into lines for its box, given the width in points of a string at Size. The
+        ''' layouts were drawn for narrower fonts: text too wide for the box wraps at spaces when the
+        ''' lines fit its height, else it stays on one line; what is still too wide is set smaller.
+        ''' </summary>
+        Friend Function Fit(ByVal width As Func(Of String, Double), ByRef fitSize As Single) As List(Of String)
+            fitSize = Size
+            Dim full As Double = width(Text)
+            If full <= W * 72 OrElse W <= 0 Then Return New List(Of String) From {Text}
+            Dim lines As New List(Of String)
+            Dim line As String = ""
+            Dim widest As Double = 0
+            For Each word As String In Text.Split(" "c)
+                Dim longer As String = If(line = "", word, line & " " & word)
+                If line <> "" AndAlso width(longer) > W * 72 Then
+                    lines.Add(line)
+                    line = word
+                Else
+                    line = longer
+                End If
+                widest = Math.Max(widest, width(line))
+            Next
+            lines.Add(line)
+            If lines.Count * Size * 1.2 > H * 72 + 1 Then
+                lines = New List(Of String) From {Text}
+                widest = full
+            End If
+            ' A word still wider than the box sets every line smaller.
+            If widest > W * 72 Then fitSize = CSng(Size * W * 72 / widest)
+            Return lines
+        End Function
 
         ''' <summary>Reads font-size, font-weight, font-style and text-align from a control's Style.</summary>
         Friend Shared Function FromStyle(ByVal style As String) As PageItem
