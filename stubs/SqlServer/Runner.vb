@@ -299,7 +299,10 @@ Public Class Runner
         For c As Integer = 0 To r.FieldCount - 1
             Dim cat As String = Category(declared(c))
             If cat = "" Then cat = Infer(rows, c)
-            Dim col As New Column With {.Name = r.GetName(c), .Type = TdsType.ForCategory(cat, TypeLength(declared(c)))}
+            ' SQLite names an unnamed expression after its text; SQL Server leaves it without a name.
+            Dim name As String = r.GetName(c)
+            If schema.Rows(c)("BaseColumnName").ToString() = "" AndAlso Not Text.RegularExpressions.Regex.IsMatch(name, "^[A-Za-z_][\w ]*$") Then name = ""
+            Dim col As New Column With {.Name = name, .Type = TdsType.ForCategory(cat, TypeLength(declared(c)))}
             For Each row As Object() In rows
                 row(c) = ToClient(row(c), cat)
                 If cat = "varchar" AndAlso row(c) IsNot Nothing Then col.Type.Size = Math.Min(8000, Math.Max(col.Type.Size, TdsWriter.Ansi.GetByteCount(CStr(row(c)))))

@@ -4,6 +4,7 @@
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Text
+Imports System.Text.RegularExpressions
 
 Public Class TdsSession
     Private ReadOnly Client As TcpClient
@@ -138,7 +139,14 @@ Public Class TdsSession
             Catch ex As Exception
                 Dim se As SqlError = TryCast(ex, SqlError)
                 Dim number As Integer = If(se IsNot Nothing, se.Number, If(TypeOf ex Is Microsoft.Data.Sqlite.SqliteException, 102, 50000))
-                w.ErrorToken(number, 16, ex.Message, procName)
+                Dim text As String = ex.Message
+                ' SQLite's words for a missing table or column, as SQL Server numbers and words them.
+                Dim m As Match = Regex.Match(text, "no such (table|column): (?:\w+\.)?(\w+)")
+                If m.Success Then
+                    number = If(m.Groups(1).Value = "table", 208, 207)
+                    text = "Invalid " & If(number = 208, "object", "column") & " name '" & m.Groups(2).Value & "'."
+                End If
+                w.ErrorToken(number, 16, text, procName)
                 w.DoneToken(done, TdsWriter.DoneError, 0, 0)
             End Try
         End SyncLock
@@ -213,6 +221,7 @@ Public Class TdsSession
             Case &H6A, &H6C : t.Size = r.ReadByte() : t.Prec = r.ReadByte() : t.Scale = r.ReadByte()
             Case &HA7, &HAF, &HE7, &HEF : t.Size = r.ReadUInt16() : t.Collation = r.ReadBytes(5)
             Case &HA5, &HAD : t.Size = r.ReadUInt16()
+            Case &H23, &H63 : t.Size = r.ReadInt32() : t.Collation = r.ReadBytes(5)
             Case &H28
             Case Else : Throw New SqlError(8016, "The stand-in does not take parameters of TDS type 0x" & t.Code.ToString("X2") & ".")
         End Select
@@ -221,9 +230,14 @@ Public Class TdsSession
 
     Private Shared Function ReadValue(r As BinaryReader, t As TdsType) As Object
         Select Case t.Code
-            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD
+            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD, &H23, &H63
                 Dim bytes As Byte()
-                If t.Size = &HFFFF Then
+                If t.Code = &H23 OrElse t.Code = &H63 Then
+                    ' TEXT / NTEXT: a four-byte length.
+                    Dim n As Integer = r.ReadInt32()
+                    If n = -1 Then Return Nothing
+                    bytes = r.ReadBytes(n)
+                ElseIf t.Size = &HFFFF Then
                     ' (max) types come in chunks.
                     If r.ReadUInt64() = ULong.MaxValue Then Return Nothing
                     Dim all As New MemoryStream
@@ -239,7 +253,7 @@ Public Class TdsSession
                     bytes = r.ReadBytes(n)
                 End If
                 If t.Code = &HA5 OrElse t.Code = &HAD Then Return bytes
-                Return If(t.Code = &HE7 OrElse t.Code = &HEF, Encoding.Unicode.GetString(bytes), TdsWriter.Ansi.GetString(bytes))
+                Return If(t.Code = &HE7 OrElse t.Code = &HEF OrElse t.Code = &H63, Encoding.Unicode.GetString(bytes), TdsWriter.Ansi.GetString(bytes))
         End Select
         Dim len As Integer = r.ReadByte()
         If len = 0 Then Return Nothing

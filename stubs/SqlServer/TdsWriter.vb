@@ -33,7 +33,8 @@ Public Class TdsType
             Case &H68 : Return "BIT"
             Case &H6D, &H6A, &H6C : Return "FLOAT"
             Case &H6F, &H28 : Return "DATETIME"
-            Case &HA7, &HAF : Return If(Size = &HFFFF, "VARCHAR", "VARCHAR(" & Size & ")")
+            Case &HA7, &HAF, &H23 : Return If(Size = &HFFFF OrElse Code = &H23, "VARCHAR", "VARCHAR(" & Size & ")")
+            Case &H63 : Return "NVARCHAR"
             Case &HE7, &HEF : Return If(Size = &HFFFF, "NVARCHAR", "NVARCHAR(" & Size \ 2 & ")")
         End Select
         Return "VARBINARY"
