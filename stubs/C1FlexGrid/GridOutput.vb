@@ -1,5 +1,7 @@
 ' Stands in for the FlexGrid's printing (PrintGrid) and Excel export (SaveGrid).
 Imports System.Drawing.Printing
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
 
 Namespace C1.Win.C1FlexGrid
 
@@ -20,38 +22,56 @@ Namespace C1.Win.C1FlexGrid
                                                mPrintRow = 1
                                                mPrintPage = 0
                                            End Sub
-                AddHandler doc.PrintPage, Sub(s, e) PrintPage(e, flags, header, footer)
+                AddHandler doc.PrintPage, Sub(s, e) PrintPage(doc, e, flags, header, footer)
+                If (flags And PrintGridFlags.ShowPreviewDialog) <> 0 Then
+                    Using dlg As New PrintPreviewDialog
+                        dlg.Document = doc
+                        dlg.StartPosition = FormStartPosition.Manual
+                        dlg.Bounds = Screen.FromControl(Me).WorkingArea
+                        dlg.ShowDialog(Me)
+                    End Using
+                End If
+                ' The print dialog comes after the preview, so printing works also where the
+                ' preview's own print button does not (Mono), which also leaves its controller behind.
+                doc.PrintController = New StandardPrintController
                 If (flags And PrintGridFlags.ShowPrintDialog) <> 0 Then
                     Using dlg As New PrintDialog
                         dlg.Document = doc
                         dlg.UseEXDialog = True
                         If dlg.ShowDialog(Me) <> DialogResult.OK Then Return False
                     End Using
-                End If
-                If (flags And PrintGridFlags.ShowPreviewDialog) <> 0 Then
-                    Using dlg As New PrintPreviewDialog
-                        dlg.Document = doc
-                        dlg.ShowDialog(Me)
-                    End Using
-                Else
+                    doc.Print()
+                ElseIf (flags And PrintGridFlags.ShowPreviewDialog) = 0 Then
                     doc.Print()
                 End If
             End Using
             Return True
         End Function
 
-        Private Sub PrintPage(ByVal e As PrintPageEventArgs, ByVal flags As PrintGridFlags, ByVal header As String, ByVal footer As String)
+        ''' <summary>
+        ''' Lays a page out, the heading row on top of each. Printer pages are drawn in points, which keeps
+        ''' text and lines together on Mono's printer output; its preview wants the default unit.
+        ''' </summary>
+        Private Sub PrintPage(ByVal doc As PrintDocument, ByVal e As PrintPageEventArgs, ByVal flags As PrintGridFlags, ByVal header As String, ByVal footer As String)
             Dim g As Graphics = e.Graphics
-            Dim m As Rectangle = e.MarginBounds
-            Dim scale As Single = 1
-            If (flags And PrintGridFlags.FitToPageWidth) <> 0 AndAlso VisibleWidth() > 0 Then scale = CSng(m.Width / VisibleWidth())
+            Dim perInch As Single = 100
+            If Not doc.PrintController.IsPreview Then
+                g.PageUnit = GraphicsUnit.Point
+                perInch = 72
+            End If
+            Dim k As Single = perInch / 100
+            Dim m As New RectangleF(e.MarginBounds.X * k, e.MarginBounds.Y * k, e.MarginBounds.Width * k, e.MarginBounds.Height * k)
+            Dim pageHeight As Single = e.PageBounds.Height * k
+            ' A screen pixel is 1/96 inch unless the grid is fitted to the page width.
+            Dim scale As Single = perInch / 96
+            If (flags And PrintGridFlags.FitToPageWidth) <> 0 AndAlso VisibleWidth() > 0 Then scale = m.Width / VisibleWidth()
             Dim h As Single = Rows.DefaultSize * scale
             Dim perPage As Integer = Math.Max(1, CInt(Math.Floor(m.Height / h)) - 1)
             Dim pages As Integer = Math.Max(1, CInt(Math.Ceiling((Rows.Count - 1) / perPage)))
             mPrintPage += 1
-            Using f As New Font(Font.FontFamily, Font.Size * scale, Font.Style), small As New Font(Font.FontFamily, 8)
+            Using f As New Font(Font.FontFamily, Font.Size * scale * 96 / perInch, Font.Style), small As New Font(Font.FontFamily, 8)
                 PrintBand(g, header, New RectangleF(m.Left, 0, m.Width, m.Top), small, mPrintPage, pages)
-                PrintBand(g, footer, New RectangleF(m.Left, m.Bottom, m.Width, e.PageBounds.Height - m.Bottom), small, mPrintPage, pages)
+                PrintBand(g, footer, New RectangleF(m.Left, m.Bottom, m.Width, pageHeight - m.Bottom), small, mPrintPage, pages)
                 PrintRow(g, 0, m.Top, scale, m.Left, f)
                 Dim y As Single = m.Top + h
                 Dim n As Integer = 0
@@ -81,6 +101,7 @@ Namespace C1.Win.C1FlexGrid
                     sf.Trimming = StringTrimming.EllipsisCharacter
                     If check IsNot Nothing Then sf.Alignment = StringAlignment.Center
                     If r > 0 AndAlso RightAligned(Me(r, c)) Then sf.Alignment = StringAlignment.Far
+                    rc.Inflate(-2 * scale, 0)
                     g.DrawString(text, f, Brushes.Black, rc, sf)
                 End Using
                 x += w
@@ -103,7 +124,37 @@ Namespace C1.Win.C1FlexGrid
         ''' Writes every row, the heading row first, to an Excel workbook; hidden columns stay hidden.
         ''' </summary>
         Public Sub SaveGrid(ByVal fileName As String, ByVal format As FileFormatEnum)
-            Throw New NotImplementedException("SaveGrid")
+            Dim book As New HSSFWorkbook
+            Dim sheet As ISheet = book.CreateSheet("Sheet1")
+            Dim styles As New Dictionary(Of Integer, ICellStyle)
+            For c As Integer = 0 To Cols.Count - 1
+                sheet.SetColumnWidth(c, Math.Min(255 * 256, Cols(c).Width * 256 \ 7))
+                sheet.SetColumnHidden(c, Cols(c).Width = 0)
+                ' Only picture formats such as "###,##0" mean the same to Excel; "n" and the like do not.
+                If Cols(c).Format.IndexOfAny("0#".ToCharArray) >= 0 Then
+                    styles(c) = book.CreateCellStyle()
+                    styles(c).DataFormat = book.CreateDataFormat().GetFormat(Cols(c).Format)
+                End If
+            Next
+            For r As Integer = 0 To Rows.Count - 1
+                Dim xr As IRow = sheet.CreateRow(r)
+                For c As Integer = 0 To Cols.Count - 1
+                    Dim v As Object = Me(r, c)
+                    If v Is Nothing OrElse IsDBNull(v) Then Continue For
+                    Dim cell As ICell = xr.CreateCell(c)
+                    If CellCheck(r, c) IsNot Nothing OrElse TypeOf v Is Boolean Then
+                        cell.SetCellValue(CBool(If(CellCheck(r, c), v)))
+                    ElseIf RightAligned(v) Then
+                        cell.SetCellValue(CDbl(v))
+                        If r > 0 AndAlso styles.ContainsKey(c) Then cell.CellStyle = styles(c)
+                    Else
+                        cell.SetCellValue(v.ToString)
+                    End If
+                Next
+            Next
+            Using f As New IO.FileStream(fileName, IO.FileMode.Create)
+                book.Write(f)
+            End Using
         End Sub
 
     End Class
