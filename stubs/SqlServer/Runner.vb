@@ -69,6 +69,7 @@ Public Module Parser
             Case Else : Throw New SqlError(102, "Incorrect syntax near '" & t(i).T & "'.")
         End Select
         Dim en As Integer = EndOf(t, i)
+        If en = i + 1 AndAlso kind <> "return" Then Throw New SqlError(102, "Incorrect syntax near '" & t(i).T & "'.")
         Dim st As New Stmt With {.Kind = kind, .Toks = t.GetRange(i, en - i)}
         i = en
         Return st
@@ -301,11 +302,15 @@ Public Class Runner
             If cat = "" Then cat = Infer(rows, c)
             ' SQLite names an unnamed expression after its text; SQL Server leaves it without a name.
             Dim name As String = r.GetName(c)
-            If schema.Rows(c)("BaseColumnName").ToString() = "" AndAlso Not Text.RegularExpressions.Regex.IsMatch(name, "^[A-Za-z_][\w ]*$") Then name = ""
+            If schema.Rows(c)("BaseTableName").ToString() = "" AndAlso Not Text.RegularExpressions.Regex.IsMatch(name, "^[A-Za-z_][\w ]*$") Then name = ""
             Dim col As New Column With {.Name = name, .Type = TdsType.ForCategory(cat, TypeLength(declared(c)))}
             For Each row As Object() In rows
                 row(c) = ToClient(row(c), cat)
-                If cat = "varchar" AndAlso row(c) IsNot Nothing Then col.Type.Size = Math.Min(8000, Math.Max(col.Type.Size, TdsWriter.Ansi.GetByteCount(CStr(row(c)))))
+                If cat = "varchar" AndAlso row(c) IsNot Nothing AndAlso col.Type.Size <> &HFFFF Then
+                    ' Longer than 8000 bytes goes as varchar(max).
+                    Dim n As Integer = TdsWriter.Ansi.GetByteCount(CStr(row(c)))
+                    col.Type.Size = If(n > 8000, &HFFFF, Math.Max(col.Type.Size, n))
+                End If
             Next
             cols.Add(col)
         Next

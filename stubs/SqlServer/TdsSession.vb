@@ -126,7 +126,13 @@ Public Class TdsSession
         Dim procName As String = ""
         Dim done As Byte = If(type = 1, TdsWriter.Done, TdsWriter.DoneProc)
         SyncLock Db
-            Dim run As New Runner(Db, w, type = 3) With {.UseDb = AddressOf UseDb}
+            Dim run As New Runner(Db, w, type = 3)
+            run.UseDb = Sub(name)
+                            Dim other As SqlDatabase = Nothing
+                            If Not Databases.TryGetValue(name, other) Then Throw New SqlError(911, "Database '" & name & "' does not exist.")
+                            w.EnvChange(1, other.Name, Db.Name)
+                            Db = other
+                        End Sub
             Try
                 If type = 1 Then
                     Dim sql As String = Encoding.Unicode.GetString(r.ReadBytes(CInt(r.BaseStream.Length - r.BaseStream.Position)))
@@ -152,9 +158,6 @@ Public Class TdsSession
         End SyncLock
     End Sub
 
-    Private Sub UseDb(name As String)
-        If Not Databases.TryGetValue(name, Db) Then Throw New SqlError(911, "Database '" & name & "' does not exist.")
-    End Sub
 
     ''' <summary>RPC: a stored procedure by name, or sp_executesql (by name or ProcID 10).</summary>
     Private Sub Rpc(r As BinaryReader, run As Runner, ByRef procName As String)
