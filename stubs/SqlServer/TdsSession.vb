@@ -220,12 +220,10 @@ Public Class TdsSession
     Private Shared Function ReadType(r As BinaryReader) As TdsType
         Dim t As New TdsType With {.Code = r.ReadByte()}
         Select Case t.Code
-            Case &H26, &H68, &H6D, &H6F, &H24 : t.Size = r.ReadByte()
-            Case &H6A, &H6C : t.Size = r.ReadByte() : t.Prec = r.ReadByte() : t.Scale = r.ReadByte()
+            Case &H26, &H68, &H6D, &H6F : t.Size = r.ReadByte()
             Case &HA7, &HAF, &HE7, &HEF : t.Size = r.ReadUInt16() : t.Collation = r.ReadBytes(5)
             Case &HA5, &HAD : t.Size = r.ReadUInt16()
             Case &H23, &H63 : t.Size = r.ReadInt32() : t.Collation = r.ReadBytes(5)
-            Case &H28
             Case Else : Throw New SqlError(8016, "The stand-in does not take parameters of TDS type 0x" & t.Code.ToString("X2") & ".")
         End Select
         Return t
@@ -271,19 +269,7 @@ Public Class TdsSession
                 End Select
             Case &H68 : Return b(0) <> 0
             Case &H6D : Return If(len = 4, CDbl(BitConverter.ToSingle(b, 0)), BitConverter.ToDouble(b, 0))
-            Case &H6F
-                If len = 4 Then Return #1/1/1900#.AddDays(BitConverter.ToUInt16(b, 0)).AddMinutes(BitConverter.ToUInt16(b, 2))
-                Return #1/1/1900#.AddDays(BitConverter.ToInt32(b, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(b, 4) / 0.3))
-            Case &H28 : Return #1/1/0001#.AddDays(b(0) + b(1) * 256 + b(2) * 65536)
-            Case &H24 : Return New Guid(b).ToString()
-            Case Else
-                ' DECIMAL / NUMERIC: sign byte, then the magnitude, least significant byte first.
-                Dim m As Decimal = 0
-                For k As Integer = len - 1 To 1 Step -1
-                    m = m * 256 + b(k)
-                Next
-                m /= CDec(Math.Pow(10, t.Scale))
-                Return If(b(0) = 1, m, -m)
+            Case Else : Return #1/1/1900#.AddDays(BitConverter.ToInt32(b, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(b, 4) / 0.3))
         End Select
     End Function
 End Class

@@ -7,8 +7,6 @@ Imports System.Text
 Public Class TdsType
     Public Code As Byte
     Public Size As Integer
-    Public Prec As Byte
-    Public Scale As Byte
     Public Collation As Byte()
 
     ' Latin1 (code page 1252), case-insensitive: the collation the login announces.
@@ -31,8 +29,8 @@ Public Class TdsType
         Select Case Code
             Case &H26 : Return If(Size = 8, "BIGINT", "INT")
             Case &H68 : Return "BIT"
-            Case &H6D, &H6A, &H6C : Return "FLOAT"
-            Case &H6F, &H28 : Return "DATETIME"
+            Case &H6D : Return "FLOAT"
+            Case &H6F : Return "DATETIME"
             Case &HA7, &HAF, &H23 : Return If(Size = &HFFFF OrElse Code = &H23, "VARCHAR", "VARCHAR(" & Size & ")")
             Case &H63 : Return "NVARCHAR"
             Case &HE7, &HEF : Return If(Size = &HFFFF, "NVARCHAR", "NVARCHAR(" & Size \ 2 & ")")
@@ -171,8 +169,7 @@ Public Class TdsWriter
     Public Sub TypeInfo(t As TdsType)
         U8(t.Code)
         Select Case t.Code
-            Case &H26, &H68, &H6D, &H6F, &H24 : U8(t.Size)
-            Case &H6A, &H6C : U8(t.Size) : U8(t.Prec) : U8(t.Scale)
+            Case &H26, &H68, &H6D, &H6F : U8(t.Size)
             Case &HA7, &HAF, &HE7, &HEF : U16(t.Size) : Raw(If(t.Collation, TdsType.Latin1))
             Case &HA5, &HAD : U16(t.Size)
         End Select
@@ -203,17 +200,13 @@ Public Class TdsWriter
                     Case &H68 : U8(If(CBool(v), 1, 0))
                     Case &H6D : If t.Size = 4 Then W.Write(CSng(v)) Else W.Write(CDbl(v))
                     Case &H6F
+                        ' Days since 1900-01-01, then 1/300 seconds since midnight.
                         Dim d As Date = CDate(v)
                         Dim days As Integer = (d.Date - #1/1/1900#).Days
-                        If t.Size = 4 Then
-                            U16(days)
-                            U16(CInt(d.TimeOfDay.TotalMinutes))
-                        Else
-                            Dim ticks As Long = CLng(Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3))
-                            If ticks >= 25920000 Then days += 1 : ticks = 0
-                            W.Write(days)
-                            W.Write(CUInt(ticks))
-                        End If
+                        Dim ticks As Long = CLng(Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3))
+                        If ticks >= 25920000 Then days += 1 : ticks = 0
+                        W.Write(days)
+                        W.Write(CUInt(ticks))
                     Case Else
                         Throw New SqlError(8114, "The stand-in cannot send a value of TDS type 0x" & t.Code.ToString("X2") & ".")
                 End Select
