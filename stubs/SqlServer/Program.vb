@@ -43,7 +43,12 @@ Module Program
         End Try
         ' "localhost" may resolve to either loopback address, so both listen.
         Dim listeners As New List(Of TcpListener) From {New TcpListener(IPAddress.Loopback, port)}
-        listeners(0).Start()
+        Try
+            listeners(0).Start()
+        Catch ex As SocketException
+            Console.Error.WriteLine("Port " & port & ": " & ex.Message)
+            Return 1
+        End Try
         Try
             Dim v6 As New TcpListener(IPAddress.IPv6Loopback, port)
             v6.Start()
