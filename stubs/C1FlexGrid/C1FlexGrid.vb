@@ -4,8 +4,8 @@ Imports System.ComponentModel
 Namespace C1.Win.C1FlexGrid
 
     ''' <summary>
-    ''' A grid whose cells hold raw values. Row 0 is the fixed heading row the forms write; clicking a
-    ''' heading sorts the rows below it. Only the members the Monitor's forms use.
+    ''' A grid whose cells hold raw values. Row 0 is the fixed heading row the forms write; a click on
+    ''' a heading sorts the rows below it.
     ''' </summary>
     Partial Public Class C1FlexGrid
         Inherits Control
@@ -13,48 +13,34 @@ Namespace C1.Win.C1FlexGrid
 
         Public Event AfterSort(ByVal sender As Object, ByVal e As SortColEventArgs)
 
-        Private mCols As New GridColumns
-        Private mRows As GridRows
-        Private mTree As New GridTree
+        Public Property AllowEditing As Boolean
+        Public Property AllowMergingFixed As AllowMergingEnum
+        Public Property StyleInfo As String
+        Public Property SelectionMode As SelectionModeEnum
+        Public Property BorderStyle As Util.BaseControls.BorderStyleEnum
+        Public ReadOnly Property Cols As New GridColumns
+        Public ReadOnly Property Rows As GridRows
+        Public ReadOnly Property Tree As New GridTree
+
         Private mColumnInfo As String = ""
         Private mRow As Integer = -1
-        Private mCol As Integer = 0
-        Private mLastSortCol As Integer = -1
-        Private mLastSortOrder As SortFlags = SortFlags.None
-        Private mInit As Boolean
-        Private WithEvents VScroll As New VScrollBar
-        Private WithEvents HScroll As New HScrollBar
+        Private mCol As Integer
+        Private mSortCol As Integer = -1
+        Private mSortOrder As SortFlags
+        Private WithEvents VScroll As New VScrollBar With {.Dock = DockStyle.Right}
+        Private WithEvents HScroll As New HScrollBar With {.Dock = DockStyle.Bottom}
 
         Public Sub New()
-            mRows = New GridRows(Me)
-            mRows.List.Add(New Object() {})
+            Rows = New GridRows(Me)
+            Rows.List.Add(New Object() {})
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint Or ControlStyles.Selectable, True)
             BackColor = SystemColors.Window
-            VScroll.Dock = DockStyle.Right
-            HScroll.Dock = DockStyle.Bottom
             Controls.Add(VScroll)
             Controls.Add(HScroll)
         End Sub
 
-        Public Property AllowEditing() As Boolean
-        Public Property AllowMergingFixed() As AllowMergingEnum
-        Public Property StyleInfo() As String
-        Public Property SelectionMode() As SelectionModeEnum
-
-        Public Property BorderStyle() As Util.BaseControls.BorderStyleEnum
-            Get
-                Return mBorder
-            End Get
-            Set(ByVal value As Util.BaseControls.BorderStyleEnum)
-                mBorder = value
-                Invalidate()
-            End Set
-        End Property
-        Private mBorder As Util.BaseControls.BorderStyleEnum
-
         ''' <summary>
-        ''' "count,...,width,Columns:": the first number is the column count and the sixth the
-        ''' default column width.
+        ''' "count,...,width,Columns:": the first number is the column count, the sixth the width.
         ''' </summary>
         Public Property ColumnInfo() As String
             Get
@@ -64,35 +50,16 @@ Namespace C1.Win.C1FlexGrid
                 mColumnInfo = value
                 Dim parts() As String = value.Split(","c)
                 Dim n As Integer = Integer.Parse(parts(0))
-                Dim w As Integer = 75
-                If parts.Length > 5 AndAlso IsNumeric(parts(5)) AndAlso CInt(parts(5)) > 0 Then w = CInt(parts(5))
-                mCols.List.Clear()
+                Dim w As Integer = If(parts.Length > 5 AndAlso Val(parts(5)) > 0, CInt(Val(parts(5))), 75)
+                Cols.List.Clear()
                 For i As Integer = 1 To n
-                    mCols.List.Add(New GridColumn(Me, w))
+                    Cols.List.Add(New GridColumn(Me, w))
                 Next
-                For i As Integer = 0 To mRows.List.Count - 1
-                    ReDim Preserve mRows.List(i)(n - 1)
+                For i As Integer = 0 To Rows.List.Count - 1
+                    ReDim Preserve Rows.List(i)(n - 1)
                 Next
                 Changed()
             End Set
-        End Property
-
-        Public ReadOnly Property Cols() As GridColumns
-            Get
-                Return mCols
-            End Get
-        End Property
-
-        Public ReadOnly Property Rows() As GridRows
-            Get
-                Return mRows
-            End Get
-        End Property
-
-        Public ReadOnly Property Tree() As GridTree
-            Get
-                Return mTree
-            End Get
         End Property
 
         ''' <summary>
@@ -100,10 +67,10 @@ Namespace C1.Win.C1FlexGrid
         ''' </summary>
         Default Public Property Item(ByVal row As Integer, ByVal col As Integer) As Object
             Get
-                Return mRows.List(row)(col)
+                Return Rows.List(row)(col)
             End Get
             Set(ByVal value As Object)
-                mRows.List(row)(col) = value
+                Rows.List(row)(col) = value
                 Invalidate()
             End Set
         End Property
@@ -117,7 +84,6 @@ Namespace C1.Win.C1FlexGrid
             End Get
             Set(ByVal value As Integer)
                 mRow = value
-                EnsureVisible()
                 Invalidate()
             End Set
         End Property
@@ -132,7 +98,7 @@ Namespace C1.Win.C1FlexGrid
         ''' Empties every cell; the rows, columns and their settings stay.
         ''' </summary>
         Public Sub Clear()
-            For Each r As Object() In mRows.List
+            For Each r As Object() In Rows.List
                 Array.Clear(r, 0, r.Length)
             Next
             Invalidate()
@@ -143,28 +109,28 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         ''' <summary>
-        ''' Sorts the rows below the heading by columns col1 through col2, keeping the order of equal
-        ''' rows, then raises AfterSort.
+        ''' Sorts the rows below the heading by columns col1 through col2, equal rows keeping their
+        ''' order, then raises AfterSort.
         ''' </summary>
         Public Sub Sort(ByVal order As SortFlags, ByVal col1 As Integer, ByVal col2 As Integer)
-            If order <> SortFlags.None AndAlso mRows.List.Count > 2 Then
-                Dim data As List(Of Object()) = mRows.List.GetRange(1, mRows.List.Count - 1)
+            If order <> SortFlags.None AndAlso Rows.List.Count > 2 Then
+                Dim data As List(Of Object()) = Rows.List.GetRange(1, Rows.List.Count - 1)
                 Dim index As New Dictionary(Of Object(), Integer)
                 For i As Integer = 0 To data.Count - 1
                     index(data(i)) = i
                 Next
-                data.Sort(Function(a As Object(), b As Object()) As Integer
+                data.Sort(Function(a, b)
                               For c As Integer = col1 To col2
                                   Dim d As Integer = CompareValues(a(c), b(c))
                                   If d <> 0 Then Return If(order = SortFlags.Descending, -d, d)
                               Next
                               Return index(a).CompareTo(index(b))
                           End Function)
-                mRows.List.RemoveRange(1, data.Count)
-                mRows.List.AddRange(data)
+                Rows.List.RemoveRange(1, data.Count)
+                Rows.List.AddRange(data)
             End If
-            mLastSortCol = col1
-            mLastSortOrder = order
+            mSortCol = col1
+            mSortOrder = order
             Invalidate()
             RaiseEvent AfterSort(Me, New SortColEventArgs(col1, order))
         End Sub
@@ -183,39 +149,43 @@ Namespace C1.Win.C1FlexGrid
         End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-            mInit = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            mInit = False
             Changed()
         End Sub
 
         ''' <summary>
-        ''' Called by the rows and columns when their layout changes.
+        ''' Keeps the cursor inside the rows and the scroll bars fitting after a change.
         ''' </summary>
         Friend Sub Changed()
-            If mRow >= mRows.List.Count Then mRow = mRows.List.Count - 1
-            If mInit Then Return
-            LayoutScrollBars()
+            mRow = Math.Min(mRow, Rows.List.Count - 1)
+            Dim h As Integer = Rows.DefaultSize
+            Dim dataRows As Integer = Math.Max(0, Rows.List.Count - 1)
+            Dim fit As Integer = Math.Max(1, (ClientSize.Height - h - If(HScroll.Visible, HScroll.Height, 0)) \ h)
+            VScroll.Visible = dataRows > fit
+            VScroll.Maximum = Math.Max(0, dataRows - 1)
+            VScroll.LargeChange = fit
+            VScroll.Value = Math.Min(VScroll.Value, Math.Max(0, dataRows - fit))
+            Dim room As Integer = ClientSize.Width - If(VScroll.Visible, VScroll.Width, 0)
+            HScroll.Visible = VisibleWidth() > room
+            HScroll.Maximum = VisibleWidth()
+            HScroll.LargeChange = Math.Max(1, room)
+            If Not HScroll.Visible Then HScroll.Value = 0
             Invalidate()
         End Sub
 
         Friend Function VisibleWidth() As Integer
-            Dim w As Integer = 0
-            For Each c As GridColumn In mCols.List
-                w += c.Width
-            Next
-            Return w
+            Return Cols.List.Sum(Function(c) c.Width)
         End Function
 
         ''' <summary>
-        ''' The text a cell shows: its value in the column's Format when it is a number.
+        ''' The text a cell shows: a number in its column's Format.
         ''' </summary>
         Friend Function CellText(ByVal row As Integer, ByVal col As Integer) As String
-            Dim v As Object = mRows.List(row)(col)
+            Dim v As Object = Rows.List(row)(col)
             If v Is Nothing OrElse IsDBNull(v) Then Return ""
-            Dim fmt As String = mCols.List(col).Format
+            Dim fmt As String = Cols(col).Format
             If row > 0 AndAlso fmt <> "" AndAlso Not TypeOf v Is Boolean AndAlso IsNumeric(v) Then
                 If TypeOf v Is String Then v = CDbl(v)
                 Return CType(v, IFormattable).ToString(fmt, Nothing)
@@ -224,11 +194,11 @@ Namespace C1.Win.C1FlexGrid
         End Function
 
         ''' <summary>
-        ''' Nothing for a cell that shows no check box, else whether it is ticked.
+        ''' Nothing for a cell without a check box, else whether it is ticked ("True" counts too).
         ''' </summary>
         Friend Function CellCheck(ByVal row As Integer, ByVal col As Integer) As Object
-            If row = 0 OrElse Not GetType(Boolean).Equals(mCols.List(col).DataType) Then Return Nothing
-            Dim v As Object = mRows.List(row)(col)
+            If row = 0 OrElse Not GetType(Boolean).Equals(Cols(col).DataType) Then Return Nothing
+            Dim v As Object = Rows.List(row)(col)
             Dim b As Boolean
             If TypeOf v Is Boolean Then Return v
             If v IsNot Nothing AndAlso Boolean.TryParse(v.ToString, b) Then Return b
@@ -239,122 +209,72 @@ Namespace C1.Win.C1FlexGrid
             Return v IsNot Nothing AndAlso Not TypeOf v Is String AndAlso Not TypeOf v Is Boolean AndAlso IsNumeric(v)
         End Function
 
-        Private Sub LayoutScrollBars()
-            Dim h As Integer = mRows.DefaultSize
-            Dim dataRows As Integer = Math.Max(0, mRows.List.Count - 1)
-            Dim fit As Integer = Math.Max(1, (ClientSize.Height - h - If(HScroll.Visible, HScroll.Height, 0)) \ h)
-            VScroll.Visible = dataRows > fit
-            VScroll.Maximum = Math.Max(0, dataRows - 1)
-            VScroll.LargeChange = fit
-            If VScroll.Value > Math.Max(0, dataRows - fit) Then VScroll.Value = Math.Max(0, dataRows - fit)
-            Dim room As Integer = ClientSize.Width - If(VScroll.Visible, VScroll.Width, 0)
-            HScroll.Visible = VisibleWidth() > room
-            HScroll.Maximum = Math.Max(0, VisibleWidth())
-            HScroll.LargeChange = Math.Max(1, room)
-            If Not HScroll.Visible Then HScroll.Value = 0
-        End Sub
-
-        Private Sub EnsureVisible()
-            If mRow < 1 OrElse Not VScroll.Visible Then Return
-            If mRow - 1 < VScroll.Value Then
-                VScroll.Value = mRow - 1
-            ElseIf mRow - 1 >= VScroll.Value + VScroll.LargeChange Then
-                VScroll.Value = Math.Min(VScroll.Maximum, mRow - VScroll.LargeChange)
-            End If
-        End Sub
-
         Private Sub Scrolled(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles VScroll.Scroll, HScroll.Scroll
             Invalidate()
         End Sub
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)
             MyBase.OnResize(e)
-            LayoutScrollBars()
+            Changed()
         End Sub
 
         Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
             MyBase.OnMouseWheel(e)
             If Not VScroll.Visible Then Return
-            Dim v As Integer = VScroll.Value - Math.Sign(e.Delta) * 3
-            VScroll.Value = Math.Max(0, Math.Min(v, VScroll.Maximum - VScroll.LargeChange + 1))
+            VScroll.Value = Math.Max(0, Math.Min(VScroll.Value - Math.Sign(e.Delta) * 3, VScroll.Maximum - VScroll.LargeChange + 1))
             Invalidate()
         End Sub
 
         ''' <summary>
-        ''' The row and column under a point of the control, -1 where there is none.
-        ''' </summary>
-        Private Sub HitTest(ByVal p As Point, ByRef row As Integer, ByRef col As Integer)
-            Dim h As Integer = mRows.DefaultSize
-            row = If(p.Y < h, 0, (p.Y - h) \ h + 1 + VScroll.Value)
-            If row >= mRows.List.Count Then row = -1
-            col = -1
-            Dim x As Integer = -HScroll.Value
-            For c As Integer = 0 To mCols.List.Count - 1
-                If p.X >= x AndAlso p.X < x + mCols.List(c).Width Then col = c
-                x += mCols.List(c).Width
-            Next
-        End Sub
-
-        ''' <summary>
-        ''' A click on a heading sorts by that column (ascending first, then the other way); a click
-        ''' on a data row selects it.
+        ''' A click on a heading sorts by its column (ascending, then the other way on a second
+        ''' click); a click on a data row selects it.
         ''' </summary>
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             Focus()
-            Dim r, c As Integer
-            HitTest(e.Location, r, c)
+            Dim h As Integer = Rows.DefaultSize
+            Dim r As Integer = If(e.Y < h, 0, (e.Y - h) \ h + 1 + VScroll.Value)
+            Dim c As Integer = -1
+            Dim x As Integer = -HScroll.Value
+            For i As Integer = 0 To Cols.Count - 1
+                If e.X >= x AndAlso e.X < x + Cols(i).Width Then c = i
+                x += Cols(i).Width
+            Next
             If e.Button = MouseButtons.Left AndAlso r = 0 AndAlso c >= 0 Then
-                Sort(If(mLastSortCol = c AndAlso mLastSortOrder = SortFlags.Ascending, SortFlags.Descending, SortFlags.Ascending), c)
-            ElseIf r > 0 Then
+                Sort(If(mSortCol = c AndAlso mSortOrder = SortFlags.Ascending, SortFlags.Descending, SortFlags.Ascending), c)
+            ElseIf r > 0 AndAlso r < Rows.List.Count Then
                 If c >= 0 Then mCol = c
                 Row = r
             End If
             MyBase.OnMouseDown(e)
         End Sub
 
-        Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
-            Return keyData = Keys.Up OrElse keyData = Keys.Down OrElse MyBase.IsInputKey(keyData)
-        End Function
-
-        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-            If e.KeyCode = Keys.Down AndAlso mRow < mRows.List.Count - 1 Then Row = Math.Max(1, mRow + 1)
-            If e.KeyCode = Keys.Up AndAlso mRow > 1 Then Row = mRow - 1
-            MyBase.OnKeyDown(e)
-        End Sub
-
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim g As Graphics = e.Graphics
-            Dim h As Integer = mRows.DefaultSize
-            Dim first As Integer = VScroll.Value + 1
+            Dim h As Integer = Rows.DefaultSize
             g.Clear(BackColor)
-            For r As Integer = 0 To mRows.List.Count - 1
-                If r > 0 AndAlso r < first Then Continue For
-                Dim y As Integer = If(r = 0, 0, (r - first + 1) * h)
+            For r As Integer = 0 To Rows.List.Count - 1
+                If r > 0 AndAlso r <= VScroll.Value Then Continue For
+                Dim y As Integer = If(r = 0, 0, (r - VScroll.Value) * h)
                 If y > ClientSize.Height Then Exit For
                 Dim x As Integer = -HScroll.Value
-                For c As Integer = 0 To mCols.List.Count - 1
-                    Dim w As Integer = mCols.List(c).Width
-                    If w > 0 Then DrawCell(g, r, c, New Rectangle(x, y, w, h))
-                    x += w
+                For c As Integer = 0 To Cols.Count - 1
+                    If Cols(c).Width > 0 Then DrawCell(g, r, c, New Rectangle(x, y, Cols(c).Width, h))
+                    x += Cols(c).Width
                 Next
             Next
-            If mBorder = Util.BaseControls.BorderStyleEnum.Light3D Then ControlPaint.DrawBorder3D(g, ClientRectangle, Border3DStyle.SunkenOuter)
+            If BorderStyle = Util.BaseControls.BorderStyleEnum.Light3D Then ControlPaint.DrawBorder3D(g, ClientRectangle, Border3DStyle.SunkenOuter)
             MyBase.OnPaint(e)
         End Sub
 
         Private Sub DrawCell(ByVal g As Graphics, ByVal r As Integer, ByVal c As Integer, ByVal rc As Rectangle)
             Dim selected As Boolean = r > 0 AndAlso r = mRow AndAlso (SelectionMode = SelectionModeEnum.Row OrElse c = mCol)
-            Dim back As Color = If(r = 0, SystemColors.Control, If(selected, SystemColors.Highlight, BackColor))
-            Dim fore As Color = If(selected, SystemColors.HighlightText, ForeColor)
-            Using b As New SolidBrush(back)
+            Using b As New SolidBrush(If(r = 0, SystemColors.Control, If(selected, SystemColors.Highlight, BackColor)))
                 g.FillRectangle(b, rc)
             End Using
             If r = 0 Then
                 ControlPaint.DrawBorder3D(g, rc, Border3DStyle.RaisedInner)
             Else
-                Using p As New Pen(SystemColors.ControlLight)
-                    g.DrawRectangle(p, rc.X, rc.Y, rc.Width - 1, rc.Height - 1)
-                End Using
+                g.DrawRectangle(SystemPens.ControlLight, rc.X, rc.Y, rc.Width - 1, rc.Height - 1)
             End If
             Dim check As Object = CellCheck(r, c)
             If check IsNot Nothing Then
@@ -363,9 +283,9 @@ Namespace C1.Win.C1FlexGrid
                 Return
             End If
             Dim flags As TextFormatFlags = TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine
-            If r > 0 AndAlso RightAligned(mRows.List(r)(c)) Then flags = flags Or TextFormatFlags.Right
+            If r > 0 AndAlso RightAligned(Rows.List(r)(c)) Then flags = flags Or TextFormatFlags.Right
             rc.Inflate(-2, 0)
-            TextRenderer.DrawText(g, CellText(r, c), Font, rc, fore, flags)
+            TextRenderer.DrawText(g, CellText(r, c), Font, rc, If(selected, SystemColors.HighlightText, ForeColor), flags)
         End Sub
 
     End Class

@@ -1,4 +1,4 @@
-' Stands in for the enums, event arguments and row/column/tree objects of the ComponentOne FlexGrid.
+' Stands in for the enums, event arguments and row, column and tree objects of the ComponentOne FlexGrid.
 Namespace C1.Win.C1FlexGrid
 
     Public Enum SortFlags
@@ -28,42 +28,26 @@ Namespace C1.Win.C1FlexGrid
         Excel = 1
     End Enum
 
-    ''' <summary>
-    ''' Tells an AfterSort handler which column was sorted and in which order.
-    ''' </summary>
     Public Class SortColEventArgs
         Inherits EventArgs
-
-        Private mCol As Integer
-        Private mOrder As SortFlags
+        Public ReadOnly Property Col As Integer
+        Public ReadOnly Property Order As SortFlags
 
         Public Sub New(ByVal col As Integer, ByVal order As SortFlags)
-            mCol = col
-            mOrder = order
+            Me.Col = col
+            Me.Order = order
         End Sub
-
-        Public ReadOnly Property Col() As Integer
-            Get
-                Return mCol
-            End Get
-        End Property
-
-        Public ReadOnly Property Order() As SortFlags
-            Get
-                Return mOrder
-            End Get
-        End Property
     End Class
 
     ''' <summary>
-    ''' One column: Width 0 hides it, Format changes only how a number is shown, DataType Boolean
-    ''' shows a check box.
+    ''' One column: Width 0 hides it, Format shapes only how a number is shown, DataType Boolean
+    ''' shows a check box (both are read as the grid paints, after the forms fill the cells).
     ''' </summary>
     Public Class GridColumn
-        Friend Owner As C1FlexGrid
+        Private Owner As C1FlexGrid
         Private mWidth As Integer
-        Private mFormat As String = ""
-        Private mDataType As Type
+        Public Property Format As String = ""
+        Public Property DataType As Type
 
         Friend Sub New(ByVal owner As C1FlexGrid, ByVal width As Integer)
             Me.Owner = owner
@@ -79,31 +63,8 @@ Namespace C1.Win.C1FlexGrid
                 Owner.Changed()
             End Set
         End Property
-
-        Public Property Format() As String
-            Get
-                Return mFormat
-            End Get
-            Set(ByVal value As String)
-                mFormat = value
-                Owner.Changed()
-            End Set
-        End Property
-
-        Public Property DataType() As Type
-            Get
-                Return mDataType
-            End Get
-            Set(ByVal value As Type)
-                mDataType = value
-                Owner.Changed()
-            End Set
-        End Property
     End Class
 
-    ''' <summary>
-    ''' The grid's columns; their number comes from ColumnInfo.
-    ''' </summary>
     Public Class GridColumns
         Friend List As New List(Of GridColumn)
 
@@ -121,10 +82,10 @@ Namespace C1.Win.C1FlexGrid
     End Class
 
     ''' <summary>
-    ''' The grid's rows, row 0 being the heading row; each row is an array of raw cell values.
+    ''' The rows, row 0 being the heading row; each row is an array of raw cell values.
     ''' </summary>
     Public Class GridRows
-        Friend Owner As C1FlexGrid
+        Private Owner As C1FlexGrid
         Friend List As New List(Of Object())
         Private mDefaultSize As Integer = 17
 
@@ -140,17 +101,15 @@ Namespace C1.Win.C1FlexGrid
                 Return List.Count
             End Get
             Set(ByVal value As Integer)
+                value = Math.Max(0, value)
                 Do While List.Count < value
                     List.Add(New Object(Owner.Cols.Count - 1) {})
                 Loop
-                If List.Count > value Then List.RemoveRange(Math.Max(0, value), List.Count - Math.Max(0, value))
+                List.RemoveRange(value, List.Count - value)
                 Owner.Changed()
             End Set
         End Property
 
-        ''' <summary>
-        ''' Row height in pixels.
-        ''' </summary>
         Public Property DefaultSize() As Integer
             Get
                 Return mDefaultSize
@@ -171,26 +130,8 @@ Namespace C1.Win.C1FlexGrid
     ''' Outline settings the designers set; the Monitor shows no outline, so they are only kept.
     ''' </summary>
     Public Class GridTree
-        Private mIndent As Integer
-        Private mLineColor As Color
-
-        Public Property Indent() As Integer
-            Get
-                Return mIndent
-            End Get
-            Set(ByVal value As Integer)
-                mIndent = value
-            End Set
-        End Property
-
-        Public Property LineColor() As Color
-            Get
-                Return mLineColor
-            End Get
-            Set(ByVal value As Color)
-                mLineColor = value
-            End Set
-        End Property
+        Public Property Indent As Integer
+        Public Property LineColor As Color
     End Class
 
 End Namespace
