@@ -10,7 +10,7 @@ Friend Class AccessLogInfo
   ''' connection string is then copied to DBConString, which every SQL command opens.
   ''' </summary>
   Friend Shared Sub Open()
-    MyDataSet = New DataSet("AccessLogInfo")
+    MyDataSet = New DataSet("AccessLog")
     If IO.File.Exists(AccessLogInfoTitle) Then
       MyDataSet.ReadXml(AccessLogInfoTitle)
     Else

@@ -17,7 +17,7 @@ Module LoadProgram
   Friend DBEntries As System.Collections.SortedList
   ''' <summary>
   ''' FirstEntry marks that the next entry record supplies LogBeginDate; ProcessInput sets it again
-  ''' at the start of each file.
+  ''' at the start of each file, and each header record at the start of each log.
   ''' </summary>
   Friend FirstEntry As Boolean = False
   Friend FirstHdr As Boolean = False
@@ -335,6 +335,7 @@ Module LoadProgram
     LogBeginDate = New System.DateTime(1900, 1, 1, 0, 0, 1)
     LogEndDate = New System.DateTime(1900, 1, 1, 0, 0, 1)
     EntryCount = 0
+    FirstEntry = True
 
     'Get the Number of input Parameters
     Dim NbrInput As Integer = InputTokens.GetUpperBound(0) + 1
@@ -522,7 +523,7 @@ Module LoadProgram
     Dim EntryDate As DateTime = New DateTime(EntDate.Substring(6, 4), EntDate.Substring(0, 2), EntDate.Substring(3, 2), EntTime.Substring(0, 2), EntTime.Substring(3, 2), EntTime.Substring(6, 2))
 
     ' EntDate supplies the month from characters 0-1, the day from 3-4 and the year from 6-9;
-    ' EntTime supplies hour, minute and second from 0-1, 3-4 and 6-7. The first entry of the file
+    ' EntTime supplies hour, minute and second from 0-1, 3-4 and 6-7. The first entry of the log
     ' sets LogBeginDate and every later entry overwrites LogEndDate, so the end is the last entry
     ' read, not necessarily the latest time.
     If FirstEntry Then
@@ -681,7 +682,7 @@ Module LoadProgram
 
     ReturnCode = sqlCmd5.Parameters("@Result").Value
     If Not ReturnCode = 0 Then
-      LoginDMS("ERROR - Type_1_35 Add Entry Record Result = " + ReturnCode.ToString)
+      LoginDMS("ERROR - Type_9_99 Update Log Record Result = " + ReturnCode.ToString)
     End If
     sqlConnection12.Close()
 

@@ -19,7 +19,7 @@ Public Class frmQryRpt3
     ''' Always sorts by LogHost then DBName, then appends one column per ListBox2 entry in list
     ''' order. It also builds a readable label list, stored in ReportSortOrder, with the SQL going
     ''' to QueryOrderStr. For example, with Program Name then Date Time it gives " ORDER BY LogHost,
-    ''' DBName, ProgName, EntDateTime " and "Host, Database, Progam Name, Date Time ".
+    ''' DBName, ProgName, EntDateTime " and "Host, Database, Program Name, Date Time ".
     ''' </summary>
     Private Sub BuildOrderBy()
         Dim i As Integer
@@ -44,7 +44,7 @@ Public Class frmQryRpt3
                     LogSortField = "Date Time"
                 ElseIf Me.ListBox2.Items(i) = "Program Name" Then
                     LogFieldName = "ProgName"
-                    LogSortField = "Progam Name"
+                    LogSortField = "Program Name"
                 ElseIf Me.ListBox2.Items(i) = "Mix Number" Then
                     LogFieldName = "EntMixNbr"
                     LogSortField = "Mix Nbr"
