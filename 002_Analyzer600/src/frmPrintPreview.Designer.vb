@@ -31,7 +31,7 @@ Partial Class frmPrintPreview
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(820, 900)
+        Me.ClientSize = New System.Drawing.Size(660, 540)
         Me.Controls.Add(Me.rptViewer)
         Me.Name = "frmPrintPreview"
         Me.Text = "Print Preview"
