@@ -61,22 +61,6 @@ Module Utilities
         Return New String() {}
     End Function
 
-#Region " Snapshot loading and selection (issue 9) "
-
-    ' Loads one snapshot file while frmLoadSingle is shown (issue 9).
-    Friend Sub LoadData()
-    End Sub
-
-    ' Loads several snapshot files while frmLoadMultiple is shown (issue 9).
-    Friend Sub MultiFileLoadStart()
-    End Sub
-
-    ' Opens the blocksize calculator for the structure on view (issue 9).
-    Friend Sub CalcShowStructure()
-    End Sub
-
-#End Region
-
 #Region " Report banners and growth (issue 10) "
 
     ' Sets StatDbsline (and Elapse, AddressCheck) for StatsNbr (issue 10).
