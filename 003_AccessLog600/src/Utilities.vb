@@ -92,6 +92,20 @@ Module Utilities
     Return dt
   End Function
 
+  ''' <summary>
+  ''' Called in a query report's ReportStart: the rows of QueryStr become its DataSource. With none
+  ''' the report is flagged through ReportNoData and cancelled, and the preview tells the user.
+  ''' </summary>
+  Friend Sub SetQuerySource(ByVal Rpt As GrapeCity.ActiveReports.SectionReport)
+    Dim dt As DataTable = QueryTable()
+    If dt.Rows.Count = 0 Then
+      ReportNoData = True
+      Rpt.Cancel()
+    Else
+      Rpt.DataSource = dt
+    End If
+  End Sub
+
   Private Sub AddQryValue(ByVal cmd As SqlCommand, ByVal Name As String, ByVal Kind As Integer, ByVal Value As String, ByVal Moment As Date)
     Select Case Kind
       Case 1

@@ -88,27 +88,27 @@ Partial Class arQueryReport1
         Me.lblCount.Style = "font-size: 9pt; font-weight: bold; text-align: right"
         Me.lblCount.Text = "Entries"
         Me.lblCount.Top = 0.65!
-        Me.lblCount.Width = 1!
+        Me.lblCount.Width = 0.9!
         '
         'lblFirst
         '
         Me.lblFirst.Height = 0.2!
-        Me.lblFirst.Left = 4.7!
+        Me.lblFirst.Left = 4.6!
         Me.lblFirst.Name = "lblFirst"
         Me.lblFirst.Style = "font-size: 9pt; font-weight: bold"
         Me.lblFirst.Text = "First Entry"
         Me.lblFirst.Top = 0.65!
-        Me.lblFirst.Width = 1.4!
+        Me.lblFirst.Width = 1.45!
         '
         'lblLast
         '
         Me.lblLast.Height = 0.2!
-        Me.lblLast.Left = 6.1!
+        Me.lblLast.Left = 6.05!
         Me.lblLast.Name = "lblLast"
         Me.lblLast.Style = "font-size: 9pt; font-weight: bold"
         Me.lblLast.Text = "Last Entry"
         Me.lblLast.Top = 0.65!
-        Me.lblLast.Width = 1.4!
+        Me.lblLast.Width = 1.45!
         '
         'Line1
         '
@@ -211,27 +211,27 @@ Partial Class arQueryReport1
         Me.txtCount.Name = "txtCount"
         Me.txtCount.Style = "font-size: 9pt; text-align: right"
         Me.txtCount.Top = 0!
-        Me.txtCount.Width = 1!
+        Me.txtCount.Width = 0.9!
         '
         'txtFirst
         '
         Me.txtFirst.Height = 0.2!
-        Me.txtFirst.Left = 4.7!
+        Me.txtFirst.Left = 4.6!
         Me.txtFirst.Name = "txtFirst"
         Me.txtFirst.OutputFormat = "yyyy-MM-dd HH:mm:ss"
-        Me.txtFirst.Style = "font-size: 9pt"
+        Me.txtFirst.Style = "font-size: 8pt"
         Me.txtFirst.Top = 0!
-        Me.txtFirst.Width = 1.4!
+        Me.txtFirst.Width = 1.45!
         '
         'txtLast
         '
         Me.txtLast.Height = 0.2!
-        Me.txtLast.Left = 6.1!
+        Me.txtLast.Left = 6.05!
         Me.txtLast.Name = "txtLast"
         Me.txtLast.OutputFormat = "yyyy-MM-dd HH:mm:ss"
-        Me.txtLast.Style = "font-size: 9pt"
+        Me.txtLast.Style = "font-size: 8pt"
         Me.txtLast.Top = 0!
-        Me.txtLast.Width = 1.4!
+        Me.txtLast.Width = 1.45!
         '
         'GroupFooter2
         '

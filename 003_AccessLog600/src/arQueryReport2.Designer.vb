@@ -130,12 +130,12 @@ Partial Class arQueryReport2
         Me.lblCol6.Style = "font-size: 8pt; font-weight: bold"
         Me.lblCol6.Text = "Structure"
         Me.lblCol6.Top = 0.65!
-        Me.lblCol6.Width = 1.25!
+        Me.lblCol6.Width = 1.2!
         '
         'lblCol7
         '
         Me.lblCol7.Height = 0.2!
-        Me.lblCol7.Left = 7.4!
+        Me.lblCol7.Left = 7.35!
         Me.lblCol7.Name = "lblCol7"
         Me.lblCol7.Style = "font-size: 8pt; font-weight: bold; text-align: right"
         Me.lblCol7.Text = "Verb"
@@ -145,7 +145,7 @@ Partial Class arQueryReport2
         'lblCol8
         '
         Me.lblCol8.Height = 0.2!
-        Me.lblCol8.Left = 7.9!
+        Me.lblCol8.Left = 7.85!
         Me.lblCol8.Name = "lblCol8"
         Me.lblCol8.Style = "font-size: 8pt; font-weight: bold; text-align: right"
         Me.lblCol8.Text = "Result"
@@ -155,22 +155,22 @@ Partial Class arQueryReport2
         'lblCol9
         '
         Me.lblCol9.Height = 0.2!
-        Me.lblCol9.Left = 8.5!
+        Me.lblCol9.Left = 8.45!
         Me.lblCol9.Name = "lblCol9"
         Me.lblCol9.Style = "font-size: 8pt; font-weight: bold"
         Me.lblCol9.Text = "Usercode"
         Me.lblCol9.Top = 0.65!
-        Me.lblCol9.Width = 0.75!
+        Me.lblCol9.Width = 0.7!
         '
         'lblCol10
         '
         Me.lblCol10.Height = 0.2!
-        Me.lblCol10.Left = 9.3!
+        Me.lblCol10.Left = 9.2!
         Me.lblCol10.Name = "lblCol10"
         Me.lblCol10.Style = "font-size: 8pt; font-weight: bold"
         Me.lblCol10.Text = "Access Code"
         Me.lblCol10.Top = 0.65!
-        Me.lblCol10.Width = 0.65!
+        Me.lblCol10.Width = 0.7!
         '
         'Line1
         '
@@ -250,13 +250,13 @@ Partial Class arQueryReport2
         Me.txtCol6.Name = "txtCol6"
         Me.txtCol6.Style = "font-size: 8pt"
         Me.txtCol6.Top = 0!
-        Me.txtCol6.Width = 1.25!
+        Me.txtCol6.Width = 1.2!
         '
         'txtCol7
         '
         Me.txtCol7.DataField = "EntDMSIIVerb"
         Me.txtCol7.Height = 0.18!
-        Me.txtCol7.Left = 7.4!
+        Me.txtCol7.Left = 7.35!
         Me.txtCol7.Name = "txtCol7"
         Me.txtCol7.Style = "font-size: 8pt; text-align: right"
         Me.txtCol7.Top = 0!
@@ -266,7 +266,7 @@ Partial Class arQueryReport2
         '
         Me.txtCol8.DataField = "EntResult"
         Me.txtCol8.Height = 0.18!
-        Me.txtCol8.Left = 7.9!
+        Me.txtCol8.Left = 7.85!
         Me.txtCol8.Name = "txtCol8"
         Me.txtCol8.Style = "font-size: 8pt; text-align: right"
         Me.txtCol8.Top = 0!
@@ -276,21 +276,21 @@ Partial Class arQueryReport2
         '
         Me.txtCol9.DataField = "EntUsercode"
         Me.txtCol9.Height = 0.18!
-        Me.txtCol9.Left = 8.5!
+        Me.txtCol9.Left = 8.45!
         Me.txtCol9.Name = "txtCol9"
         Me.txtCol9.Style = "font-size: 8pt"
         Me.txtCol9.Top = 0!
-        Me.txtCol9.Width = 0.75!
+        Me.txtCol9.Width = 0.7!
         '
         'txtCol10
         '
         Me.txtCol10.DataField = "EntAccesscode"
         Me.txtCol10.Height = 0.18!
-        Me.txtCol10.Left = 9.3!
+        Me.txtCol10.Left = 9.2!
         Me.txtCol10.Name = "txtCol10"
         Me.txtCol10.Style = "font-size: 8pt"
         Me.txtCol10.Top = 0!
-        Me.txtCol10.Width = 0.65!
+        Me.txtCol10.Width = 0.7!
         '
         'PageFooter
         '

@@ -5,15 +5,7 @@ Namespace AccessLog_60._0
 Public Class arQueryReport2
 
     Private Sub arQueryReport2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
-        Dim dt As DataTable = QueryTable()
-        ' With no rows the report is flagged through ReportNoData and cancelled; the preview then
-        ' tells the user instead of opening.
-        If dt.Rows.Count = 0 Then
-            ReportNoData = True
-            Me.Cancel()
-            Exit Sub
-        End If
-        Me.DataSource = dt
+        SetQuerySource(Me)
     End Sub
 
     Private Sub PageHeader_Format(sender As Object, e As EventArgs) Handles PageHeader.Format
