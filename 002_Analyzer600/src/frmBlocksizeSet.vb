@@ -1,11 +1,13 @@
 ''' <summary>
-''' Blocksize calculator for sets.
-''' Shell: the form its callers open. The screen itself is still to be written.
+''' The set blocksize calculator: the data set calculator with the two words every set block
+''' carries.
 ''' </summary>
 Public Class frmBlocksizeSet
 
-    Private Sub frmBlocksizeSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Location = InitPoint
-    End Sub
+    Protected Overrides ReadOnly Property BlockOverhead As Integer
+        Get
+            Return 2
+        End Get
+    End Property
 
 End Class

@@ -149,7 +149,7 @@ Public Class frmViewSet
                 LoginDMS("ERROR - View Set")
                 LoginDMS(exp.ToString)
             End Try
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             conn.Close()
             cmd = Nothing
             dr = Nothing
@@ -157,6 +157,18 @@ Public Class frmViewSet
         End If
 
         '### Show Loading Data
+
+        ' Loading and segment values show N/A unless their rows are found below.
+        txtLoading.Text = "N/A"
+        txtFine.Text = "N/A"
+        txtCoarse.Text = "N/A"
+        txtBias.Text = "N/A"
+        txtBlkBias.Text = "N/A"
+        txtDASDLSegs.Text = "N/A"
+        txtAllocated.Text = "N/A"
+        txtInUseSegs.Text = "N/A"
+        txtUser.Text = "N/A"
+        txtSystem.Text = "N/A"
 
         If LoadsNbr = -1 Then
             ' Warnings are joined with line breaks so each missing section gets its own line in
@@ -199,7 +211,7 @@ Public Class frmViewSet
                 LoginDMS("ERROR - View Set")
                 LoginDMS(exp.ToString)
             End Try
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             conn.Close()
             cmd = Nothing
 
@@ -227,6 +239,10 @@ Public Class frmViewSet
             Try
                 reader = cmd.ExecuteReader()
                 If Not reader.HasRows Then
+                    If msgstr.Length > 0 Then
+                        msgstr = msgstr & vbCrLf
+                    End If
+                    msgstr = msgstr & "Segment Data Does Not Exist for this Structure"
                 Else
                     dt2.Load(reader)
                     dr = dt2.Rows(0)
@@ -276,7 +292,7 @@ Public Class frmViewSet
             LoginDMS("ERROR - View Structures")
             LoginDMS(exp.ToString)
         End Try
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         conn.Close()
         cmd = Nothing
 
