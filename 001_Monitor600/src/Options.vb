@@ -811,7 +811,7 @@ Friend Class Options
     End Sub
 
     ''' <summary>
-    ''' The column is added under the name shown and is not read by any property in this class.
+    ''' Like Update_9005, this step adds a column to the "Databases" table, not to "Options".
     ''' </summary>
     Private Shared Sub Update_9007()
         Dim c As DataColumn
@@ -820,7 +820,7 @@ Friend Class Options
         c.DataType = System.Type.GetType("System.Boolean")
         c.ColumnName = "DBRDBDatabase"
         c.AllowDBNull = True
-        Monitor_600.MyDataSet.Tables("Options").Columns.Add(c)
+        Monitor_600.MyDataSet.Tables("Databases").Columns.Add(c)
     End Sub
 
     Private Shared Sub Update_9008()

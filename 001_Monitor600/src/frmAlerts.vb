@@ -13,6 +13,10 @@ Imports System.Net
 ''' </summary>
 Public Class frmAlerts
 
+    ''' <summary>
+    ''' Index of the hidden grid column that holds each alert's AlertID. Edit and Delete read it to
+    ''' find the row in the Alerts table.
+    ''' </summary>
     Private Const AlertColumn As Integer = 7
 
     Friend AddAlert As frmAddAlert
@@ -168,7 +172,7 @@ Public Class frmAlerts
 
         AlertAdd = 1 'Set the Flag to update the record
         ' The AlertID stored in the hidden column tells frmAddAlert which table row to update.
-        EditingRow = Integer.Parse(fg.Item(RowNumber, 7).ToString)
+        EditingRow = Integer.Parse(fg.Item(RowNumber, AlertColumn).ToString)
         AddAlert = New frmAddAlert
         AddAlert.ShowDialog(Me)
         AddAlert.Dispose()
@@ -218,7 +222,7 @@ Public Class frmAlerts
             EP.SetError(txtWarnTime, "")
 
             If tit < 1 Then
-                EP.SetError(txtInterval, "Interval Time must be gtr than 10")
+                EP.SetError(txtInterval, "Interval Time must be gtr than 0")
             Else
                 EP.SetError(txtInterval, "")
 
@@ -340,7 +344,7 @@ Public Class frmAlerts
         End If
 
         AlertAdd = 2 'Set the Flag to Delete the record
-        EditingRow = Integer.Parse(fg.Item(RowNumber, 7).ToString)
+        EditingRow = Integer.Parse(fg.Item(RowNumber, AlertColumn).ToString)
         ' Rows.Find looks up by the Alerts table's primary key, using the AlertID read from the
         ' hidden grid column.
         MyRow = MyDataSet.Tables("Alerts").Rows.Find(EditingRow)   'Find the Record to Delete
@@ -380,7 +384,7 @@ Public Class frmAlerts
         End Try
 
         If tim < 1 Then
-            EP.SetError(txtInterval, "Alert Interval must be 10 or higher")
+            EP.SetError(txtInterval, "Alert Interval must be 1 or higher")
             IntervalError = True
         Else
             EP.SetError(txtInterval, "")
@@ -484,8 +488,6 @@ Public Class frmAlerts
             Else
                 MySmtpClient.UseDefaultCredentials = True
             End If
-
-            MySmtpClient.Credentials = MyCredential
 
             MySmtpClient.Send(MyMailMessage)
 

@@ -169,8 +169,9 @@ Public Class frmDBDirectory
 		Me.Close()
 	End Sub
 
-	Private Sub fg_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub fg_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles fg.DoubleClick
 		Dim selectedrow As Integer = fg.RowSel
+		If selectedrow < 1 Then Exit Sub
 		SelectedHost = fg.Item(selectedrow, 0).ToString
 		SelectedUsercode = fg.Item(selectedrow, 1).ToString
 		SelectedName = fg.Item(selectedrow, 2).ToString
@@ -182,6 +183,7 @@ Public Class frmDBDirectory
             SelectedRDBFunc = fg.Item(selectedrow, 5).ToString
         End If
         SelectedIPAddr = fg.Item(selectedrow, 6).ToString
+        SelectedDBName = If(SelectedUsercode = "*", "*", "(" & SelectedUsercode & ")") & SelectedName
         DatabaseSelected = True
 		ConnectionRequested = True
 		Me.Close()

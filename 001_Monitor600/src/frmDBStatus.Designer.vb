@@ -374,7 +374,7 @@ Partial Class frmDBStatus
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(48, 16)
         Me.Label26.TabIndex = 25
-        Me.Label26.Text = "ASBN:"
+        Me.Label26.Text = "ABSN:"
         '
         'lblABSN
         '

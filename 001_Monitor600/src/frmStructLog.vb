@@ -159,7 +159,7 @@ Public Class frmStructLog
         LogSortOrder = e.Order
     End Sub
 
-    Private Sub fg_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub fg_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles fg.MouseUp
         Dim scPoint As Point
 
         If e.Button <> MouseButtons.Right Then Exit Sub

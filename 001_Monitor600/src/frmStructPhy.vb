@@ -152,7 +152,7 @@ Public Class frmStructPhy
         Catch ex As Exception
             MsgBox(ex.StackTrace)
             ExceptionLogger(ex)
-            FatalErrorProcess()
+            UnExpectedError()
         End Try
 
     End Sub
@@ -174,7 +174,7 @@ Public Class frmStructPhy
         PhySortOrder = e.Order
     End Sub
 
-    Private Sub fg_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub fg_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles fg.MouseUp
         Dim scPoint As Point
 
         If e.Button <> MouseButtons.Right Then Exit Sub
