@@ -45,7 +45,7 @@ Partial Class frmViewDS
         Me.lvView.MultiSelect = False
         Me.lvView.Location = New System.Drawing.Point(12, 45)
         Me.lvView.Name = "lvView"
-        Me.lvView.Size = New System.Drawing.Size(670, 400)
+        Me.lvView.Size = New System.Drawing.Size(670, 450)
         Me.lvView.UseCompatibleStateImageBehavior = False
         Me.lvView.View = System.Windows.Forms.View.Details
         '
@@ -62,15 +62,15 @@ Partial Class frmViewDS
         'txtWarnMsg
         '
         Me.txtWarnMsg.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtWarnMsg.Location = New System.Drawing.Point(12, 455)
+        Me.txtWarnMsg.Location = New System.Drawing.Point(12, 500)
         Me.txtWarnMsg.Name = "txtWarnMsg"
-        Me.txtWarnMsg.Size = New System.Drawing.Size(670, 60)
+        Me.txtWarnMsg.Size = New System.Drawing.Size(670, 45)
         '
         'cmdSelectStrut
         '
         Me.cmdSelectStrut.AutoSize = True
         Me.cmdSelectStrut.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdSelectStrut.Location = New System.Drawing.Point(12, 525)
+        Me.cmdSelectStrut.Location = New System.Drawing.Point(12, 565)
         Me.cmdSelectStrut.Name = "cmdSelectStrut"
         Me.cmdSelectStrut.TabStop = True
         Me.cmdSelectStrut.Text = "Select Structure"
@@ -79,7 +79,7 @@ Partial Class frmViewDS
         '
         Me.cmdCalc.AutoSize = True
         Me.cmdCalc.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdCalc.Location = New System.Drawing.Point(300, 525)
+        Me.cmdCalc.Location = New System.Drawing.Point(300, 565)
         Me.cmdCalc.Name = "cmdCalc"
         Me.cmdCalc.TabStop = True
         Me.cmdCalc.Text = "Blocksize Calc"
@@ -88,7 +88,7 @@ Partial Class frmViewDS
         '
         Me.cmdMainMenu.AutoSize = True
         Me.cmdMainMenu.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdMainMenu.Location = New System.Drawing.Point(590, 525)
+        Me.cmdMainMenu.Location = New System.Drawing.Point(590, 565)
         Me.cmdMainMenu.Name = "cmdMainMenu"
         Me.cmdMainMenu.TabStop = True
         Me.cmdMainMenu.Text = "Main Menu"
@@ -97,7 +97,7 @@ Partial Class frmViewDS
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(696, 560)
+        Me.ClientSize = New System.Drawing.Size(696, 600)
         Me.Controls.Add(Me.txtHeading)
         Me.Controls.Add(Me.lvView)
         Me.Controls.Add(Me.txtWarnMsg)
