@@ -17,7 +17,7 @@ End Class
 ''' Each test works on a database of its own on one stand-in.
 ''' </summary>
 Public Class SnapshotTests
-    Implements IClassFixture(Of AnalyzerDatabase)
+    Implements IClassFixture(Of AnalyzerDatabase), IDisposable
 
     Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath, "ansnap" & Guid.NewGuid.ToString("N"))
 
@@ -27,6 +27,10 @@ Public Class SnapshotTests
         DBConString = db.ConnectionString
         ' DisplayStatusLine writes the status bar of the main window.
         AnalyzerForm = New dbaAnalyzer
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Dir, True)
     End Sub
 
     ''' <summary>
