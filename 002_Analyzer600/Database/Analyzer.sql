@@ -409,3 +409,203 @@ CREATE PROCEDURE ViewSet4 @DBNbr BIGINT, @StrNbr BIGINT, @Section INT
 AS
     SELECT * FROM Segments WHERE Seg_DBNbr = @DBNbr AND Seg_StrNbr = @StrNbr AND Seg_Section = @Section
 GO
+
+-- Reports and print jobs
+
+-- The area (set) and file (segment) growth per day the growth routines work out for a segments
+-- snapshot, as PopGrowth holds the population growth.
+CREATE TABLE SegGrowth (
+    Sg_DBNbr BIGINT NOT NULL,
+    Sg_StrNbr INT NOT NULL,
+    Sg_Section INT NOT NULL,
+    Sg_AreaGrowth FLOAT NULL,
+    Sg_SegGrowth FLOAT NULL
+)
+GO
+
+-- Host, database and date-time of one snapshot (@SnapType as in the snapshot files), for the
+-- report banners; a statistics snapshot adds its elapse time and address check.
+CREATE PROCEDURE GetSnapFields @SnapType VARCHAR(10), @DBNbr BIGINT
+AS
+    IF @SnapType = 'STATS'
+        SELECT Mast_HostName AS HostName, Mast_DBName AS DBName, Mast_DateTime AS SnapDateTime,
+            Mast_Elapse AS Elapse, Mast_AddressCheck AS AddressCheck FROM Master WHERE Mast_DBNbr = @DBNbr
+    IF @SnapType = 'POP'
+        SELECT Pm_HostName AS HostName, Pm_DBName AS DBName, Pm_DateTime AS SnapDateTime FROM Popmast WHERE Pm_DBNbr = @DBNbr
+    IF @SnapType = 'LEVELS'
+        SELECT Lm_HostName AS HostName, Lm_DBName AS DBName, Lm_DateTime AS SnapDateTime FROM Levmast WHERE Lm_DBNbr = @DBNbr
+    IF @SnapType = 'LOADING'
+        SELECT Ldm_HostName AS HostName, Ldm_DBName AS DBName, Ldm_DateTime AS SnapDateTime FROM Loadmast WHERE Ldm_DBNbr = @DBNbr
+    IF @SnapType = 'SEGS'
+        SELECT Sm_HostName AS HostName, Sm_DBName AS DBName, Sm_DateTime AS SnapDateTime FROM Segmast WHERE Sm_DBNbr = @DBNbr
+GO
+
+-- Population growth per day of each structure of population snapshot @DBNbr, against the oldest
+-- earlier snapshot of its database taken at most @Days days before it. Returns the number of
+-- structures worked out: 0 when there is no such snapshot.
+CREATE PROCEDURE CalcPopGrowth @DBNbr BIGINT, @Days INT
+AS
+    DECLARE @Time DATETIME
+    DECLARE @Old BIGINT
+    DECLARE @OldTime DATETIME
+    SELECT @Time = Pm_DateTime FROM Popmast WHERE Pm_DBNbr = @DBNbr
+    SELECT TOP 1 @Old = o.Pm_DBNbr, @OldTime = o.Pm_DateTime FROM Popmast o JOIN Popmast n ON n.Pm_DBNbr = @DBNbr
+        AND o.Pm_HostName = n.Pm_HostName AND o.Pm_DBName = n.Pm_DBName
+        WHERE o.Pm_DateTime < @Time AND o.Pm_DateTime >= DATEADD(day, 0 - @Days, @Time) ORDER BY o.Pm_DateTime
+    DELETE FROM PopGrowth WHERE Pg_DBNbr = @DBNbr
+    INSERT INTO PopGrowth (Pg_DBNbr, Pg_StrNbr, Pg_Section, Pg_Growth)
+        SELECT @DBNbr, n.Pop_StrNbr, n.Pop_Section,
+            (n.Pop_Current_Population - o.Pop_Current_Population) * 1440.0 / DATEDIFF(minute, @OldTime, @Time)
+        FROM Population n JOIN Population o ON o.Pop_DBNbr = @Old AND o.Pop_StrNbr = n.Pop_StrNbr AND o.Pop_Section = n.Pop_Section
+        WHERE n.Pop_DBNbr = @DBNbr
+    SELECT COUNT(*) AS Structures FROM PopGrowth WHERE Pg_DBNbr = @DBNbr
+GO
+
+-- Area and file growth per day of each structure of segments snapshot @DBNbr, the same way.
+CREATE PROCEDURE CalcSegGrowth @DBNbr BIGINT, @Days INT
+AS
+    DECLARE @Time DATETIME
+    DECLARE @Old BIGINT
+    DECLARE @OldTime DATETIME
+    SELECT @Time = Sm_DateTime FROM Segmast WHERE Sm_DBNbr = @DBNbr
+    SELECT TOP 1 @Old = o.Sm_DBNbr, @OldTime = o.Sm_DateTime FROM Segmast o JOIN Segmast n ON n.Sm_DBNbr = @DBNbr
+        AND o.Sm_HostName = n.Sm_HostName AND o.Sm_DBName = n.Sm_DBName
+        WHERE o.Sm_DateTime < @Time AND o.Sm_DateTime >= DATEADD(day, 0 - @Days, @Time) ORDER BY o.Sm_DateTime
+    DELETE FROM SegGrowth WHERE Sg_DBNbr = @DBNbr
+    INSERT INTO SegGrowth (Sg_DBNbr, Sg_StrNbr, Sg_Section, Sg_AreaGrowth, Sg_SegGrowth)
+        SELECT @DBNbr, n.Seg_StrNbr, n.Seg_Section,
+            (n.Seg_Allocated_UserAreas - o.Seg_Allocated_UserAreas) * 1440.0 / DATEDIFF(minute, @OldTime, @Time),
+            (n.Seg_Inuse_Segments - o.Seg_Inuse_Segments) * 1440.0 / DATEDIFF(minute, @OldTime, @Time)
+        FROM Segments n JOIN Segments o ON o.Seg_DBNbr = @Old AND o.Seg_StrNbr = n.Seg_StrNbr AND o.Seg_Section = n.Seg_Section
+        WHERE n.Seg_DBNbr = @DBNbr
+    SELECT COUNT(*) AS Structures FROM SegGrowth WHERE Sg_DBNbr = @DBNbr
+GO
+
+-- Wasted Space: each structure of the statistics snapshot with the words its block leaves unused
+-- up to the next 30-word segment, the DASDL load factor of the loading snapshot and the DASDL
+-- population of the population snapshot (a set without its own row takes its data set's).
+CREATE PROCEDURE RptWasted @DBNbr BIGINT, @PopDBNbr BIGINT, @LoadDBNbr BIGINT
+AS
+    SELECT Phy_StrNbr, Phy_StrName, Phy_StrType, Phy_RecSize, Phy_StructBlockFactor, Phy_StructBlockSize,
+        (30 - Phy_StructBlockSize % 30) % 30 AS calWastedSpace, Phy_StructChecksum, Load_DASDL_Loadfactor,
+        ISNULL(Pop_DASDL_Population, (SELECT MAX(f.Pop_DASDL_Population) FROM Population f
+            WHERE f.Pop_DBNbr = @PopDBNbr AND f.Pop_StrNbr = Phy_Familynbr)) AS Pop_DASDL_Population
+    FROM Physical
+    LEFT JOIN Loading ON Load_DBNbr = @LoadDBNbr AND Load_StrNbr = Phy_StrNbr AND Load_Section = Phy_Section
+    LEFT JOIN Population ON Pop_DBNbr = @PopDBNbr AND Pop_StrNbr = Phy_StrNbr AND Pop_Section = Phy_Section
+    WHERE Phy_DBNbr = @DBNbr
+    ORDER BY calWastedSpace DESC, Phy_StrName
+GO
+
+-- Variable Format Detail: one row per record type of each variable-format data set of the
+-- population snapshot, with its counts, sizes and growth.
+CREATE PROCEDURE RptVFDet @DBNbr BIGINT
+AS
+    SELECT Ps_StrName, Pvf_StrNbr, Pvf_Section, Pop_DASDL_Population, Pop_Current_Population,
+        Pop_Areas AS Areas, Pg_Growth, Pvf_ActAvgRecsize, Pvf_ActMinRecsize, Pvf_ActMaxRecsize,
+        Pop_Deleted_Records, Pop_Unused_Records, Pop_Unallocated_Records,
+        Pvft_RecType, Pvft_Recordsize, Pvft_AvailableSlots, Pvft_CurrentPop
+    FROM PopVF
+    JOIN PopStruct ON Ps_DBNbr = Pvf_DBNbr AND Ps_StrNbr = Pvf_StrNbr AND Ps_Section = Pvf_Section
+    JOIN Population ON Pop_DBNbr = Pvf_DBNbr AND Pop_StrNbr = Pvf_StrNbr AND Pop_Section = Pvf_Section
+    JOIN PopVFType ON Pvft_DBNbr = Pvf_DBNbr AND Pvft_StrNbr = Pvf_StrNbr AND Pvft_Section = Pvf_Section
+    LEFT JOIN PopGrowth ON Pg_DBNbr = Pvf_DBNbr AND Pg_StrNbr = Pvf_StrNbr AND Pg_Section = Pvf_Section
+    WHERE Pvf_DBNbr = @DBNbr
+    ORDER BY Ps_StrName, Pvf_Section, Pvft_RecType
+GO
+
+-- The same for the newest population snapshot of every database.
+CREATE PROCEDURE RptVFDetM
+AS
+    SELECT Pm_DBName, Pm_HostName, Pm_DateTime, Ps_StrName, Pvf_StrNbr, Pvf_Section,
+        Pop_DASDL_Population, Pop_Current_Population, Pop_Areas AS Areas, Pg_Growth,
+        Pvf_ActAvgRecsize, Pvf_ActMinRecsize, Pvf_ActMaxRecsize,
+        Pop_Deleted_Records, Pop_Unused_Records, Pop_Unallocated_Records,
+        Pvft_RecType, Pvft_Recordsize, Pvft_AvailableSlots, Pvft_CurrentPop
+    FROM Popmast
+    JOIN PopVF ON Pvf_DBNbr = Pm_DBNbr
+    JOIN PopStruct ON Ps_DBNbr = Pvf_DBNbr AND Ps_StrNbr = Pvf_StrNbr AND Ps_Section = Pvf_Section
+    JOIN Population ON Pop_DBNbr = Pvf_DBNbr AND Pop_StrNbr = Pvf_StrNbr AND Pop_Section = Pvf_Section
+    JOIN PopVFType ON Pvft_DBNbr = Pvf_DBNbr AND Pvft_StrNbr = Pvf_StrNbr AND Pvft_Section = Pvf_Section
+    LEFT JOIN PopGrowth ON Pg_DBNbr = Pvf_DBNbr AND Pg_StrNbr = Pvf_StrNbr AND Pg_Section = Pvf_Section
+    WHERE NOT EXISTS (SELECT n.Pm_DBNbr FROM Popmast n WHERE n.Pm_HostName = Popmast.Pm_HostName
+        AND n.Pm_DBName = Popmast.Pm_DBName AND n.Pm_DateTime > Popmast.Pm_DateTime)
+    ORDER BY Pm_DBName, Pm_HostName, Ps_StrName, Pvf_Section, Pvft_RecType
+GO
+
+-- Print jobs: the names, a header (columns as RunPrintJob reads them), its report lines in order
+-- and its number of multi-database (type 6) lines.
+CREATE PROCEDURE GetPJNames
+AS
+    SELECT PJ_Name FROM PJHeader ORDER BY PJ_Name
+GO
+
+CREATE PROCEDURE GetPJHeader @PJName VARCHAR(100)
+AS
+    SELECT PJ_Name, PJ_Host, PJ_Database, PJ_Printer, PJ_PDFdir FROM PJHeader WHERE PJ_Name = @PJName
+GO
+
+CREATE PROCEDURE GetPJDetail @PJName VARCHAR(100)
+AS
+    SELECT PJD_Nbr, PJD_Name, PJD_Report, PJD_Type, PJD_SubType, PJD_TypeSub FROM PJDetail
+    WHERE PJD_Name = @PJName ORDER BY PJD_Nbr
+GO
+
+CREATE PROCEDURE PJDetailMuliCount @PJName VARCHAR(100), @RowCount INT OUTPUT
+AS
+    SELECT @RowCount = COUNT(*) FROM PJDetail WHERE PJD_Name = @PJName AND PJD_Type = 6
+GO
+
+CREATE PROCEDURE PJAddHeader @PJName VARCHAR(100), @Host VARCHAR(18), @Database VARCHAR(36),
+    @Printer VARCHAR(100), @PDFdir VARCHAR(255)
+AS
+    INSERT INTO PJHeader (PJ_Name, PJ_Host, PJ_Database, PJ_Printer, PJ_PDFdir)
+    VALUES (@PJName, @Host, @Database, @Printer, @PDFdir)
+GO
+
+CREATE PROCEDURE PJAddDetail @PJName VARCHAR(100), @RptName VARCHAR(100), @Type INT, @SubType INT
+AS
+    INSERT INTO PJDetail (PJD_Name, PJD_Report, PJD_Type, PJD_SubType, PJD_TypeSub)
+    VALUES (@PJName, @RptName, @Type, @SubType, CAST(@Type AS VARCHAR(4)) + ',' + CAST(@SubType AS VARCHAR(4)))
+GO
+
+CREATE PROCEDURE PJDelete @PJName VARCHAR(100)
+AS
+    DELETE FROM PJDetail WHERE PJD_Name = @PJName
+    DELETE FROM PJHeader WHERE PJ_Name = @PJName
+GO
+
+-- The databases of an All job, host and name: every database with a snapshot (PJDBs1), those of
+-- host @Param1 (PJDBs2) or those named @Param1 on any host (PJDBs3).
+CREATE PROCEDURE PJDBs1 @Param1 VARCHAR(100)
+AS
+    SELECT HostName, DBName FROM (
+        SELECT Mast_HostName AS HostName, Mast_DBName AS DBName FROM Master
+        UNION ALL SELECT Pm_HostName, Pm_DBName FROM Popmast
+        UNION ALL SELECT Lm_HostName, Lm_DBName FROM Levmast
+        UNION ALL SELECT Ldm_HostName, Ldm_DBName FROM Loadmast
+        UNION ALL SELECT Sm_HostName, Sm_DBName FROM Segmast) AS Dbs
+    GROUP BY HostName, DBName ORDER BY HostName, DBName
+GO
+
+CREATE PROCEDURE PJDBs2 @Param1 VARCHAR(100)
+AS
+    SELECT HostName, DBName FROM (
+        SELECT Mast_HostName AS HostName, Mast_DBName AS DBName FROM Master
+        UNION ALL SELECT Pm_HostName, Pm_DBName FROM Popmast
+        UNION ALL SELECT Lm_HostName, Lm_DBName FROM Levmast
+        UNION ALL SELECT Ldm_HostName, Ldm_DBName FROM Loadmast
+        UNION ALL SELECT Sm_HostName, Sm_DBName FROM Segmast) AS Dbs
+    WHERE HostName = @Param1 GROUP BY HostName, DBName ORDER BY HostName, DBName
+GO
+
+CREATE PROCEDURE PJDBs3 @Param1 VARCHAR(100)
+AS
+    SELECT HostName, DBName FROM (
+        SELECT Mast_HostName AS HostName, Mast_DBName AS DBName FROM Master
+        UNION ALL SELECT Pm_HostName, Pm_DBName FROM Popmast
+        UNION ALL SELECT Lm_HostName, Lm_DBName FROM Levmast
+        UNION ALL SELECT Ldm_HostName, Ldm_DBName FROM Loadmast
+        UNION ALL SELECT Sm_HostName, Sm_DBName FROM Segmast) AS Dbs
+    WHERE DBName = @Param1 GROUP BY HostName, DBName ORDER BY HostName, DBName
+GO

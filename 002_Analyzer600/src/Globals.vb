@@ -185,4 +185,38 @@ Module Globals
 
 #End Region
 
+#Region "Reports and print jobs (issue 10)"
+
+    ''' <summary>
+    ''' Every report Print_Report produces, as "type,subtype,class,name" with the name its log and
+    ''' placeholder lines give it. The report screens list types 0 to 4 and type 6 from here, and
+    ''' frmPJMaint builds a job's report lines from it.
+    ''' </summary>
+    Friend ReadOnly ReportList As String() = {
+        "0,0,arAudit,Audit Report", "0,1,arGeneral,General Report", "0,2,arAllowedcore,Allowedcore Report",
+        "0,3,arAttributes,Attributes Report", "0,4,arDSAvgWait,Dataset Average Wait Report",
+        "0,5,arDSLogIO,Dataset Logical I/O Report", "0,6,arDSvsSetFinds,Dataset vs Set Finds Report",
+        "0,7,arPhyvsLogIO,Physical vs Logical I/O Report", "0,8,arReblock,Reblock Report",
+        "0,9,arSetAvgWait,Set Average Wait Report", "0,10,arSetLogIO,Set Logical I/O Report",
+        "0,11,arPhyIO,Physical I/O Report", "0,12,arTask,Active Task Report", "0,13,arWasted,Wasted Space Report",
+        "0,14,arAuditLockStats,Audit Lock Statistics", "0,15,arStructLockStats,Structure Lock Statistics",
+        "1,0,arCompactDet,Compact Detail Report", "1,1,arLimitError,Limit Error Report",
+        "1,2,arPerFull,Percent Full Report", "1,3,arPerDeleted,Percent Deleted Report",
+        "1,4,arPopDet,Population Detail Report", "1,5,arVFDet,Variable Format Detail Report",
+        "1,6,arDirectDet,Direct Detail Report", "1,7,arOrderedDet,Ordered Dataset Detail Report",
+        "1,8,arRandomDet,Random Detail Report", "1,9,arISPop,I/S Set Population Report",
+        "1,10,arIRPop,I/R Set Population Report", "2,0,arLevelAnal,Level Analysis Report",
+        "2,1,arLevelDet,Level Detail Report", "2,2,arMaxLevel,Max Level Report", "3,0,arSetBias,Set Bias Report",
+        "3,1,arSetLoading,Set Loading Report", "4,0,arPerAreasUsed,Percent Areas Used Report",
+        "4,1,arDiskSegUse,Disk Segment Usage Report", "4,2,arSetLimitError,Set LimitError Report",
+        "4,3,arSegLimitError,File LimitError Report", "4,4,arFileSize,File Size Report",
+        "6,0,arLimitErrorM,LimitError Multi DB Report", "6,1,arPerFullM,Percent Full Multi DB Report",
+        "6,2,arPerDeletedM,Percent Deleted Multi DB Report", "6,3,arSetLimitErrorM,Set LimitError Multi DB Report",
+        "6,4,arVFDetM,Varible Format Detail Multi DB Report", "6,5,arCompactDetM,Compact Detail Multi DB Report",
+        "6,6,arDBSize,Database Size Report", "6,7,arPerAreasUsedM,Percent Areas Used Multi DB Report",
+        "6,8,arMaxLevelM,Max Levels Multi DB Report", "6,9,arSegLimitErrorM,File LimitError Multi DB Report",
+        "6,10,arFileSizeM,File Size Multi DB Report"}
+
+#End Region
+
 End Module

@@ -43,7 +43,9 @@ Module PrintJobModule
             LoginDMS("ERROR - Print Job Find Exception - " & PrintJobName.ToString & " " & exp.ToString)
             LoginDMS("Print Job Terminated")
             If PrintJobRequest Then
+                ' Application.Exit does not stop this Sub, so it returns here as the message path does.
                 Application.Exit()
+                Exit Sub
             Else
                 MessageBox.Show("Print Job not Found")
                 Exit Sub
@@ -63,6 +65,7 @@ Module PrintJobModule
             LoginDMS("Print Job Terminated")
             If PrintJobRequest Then
                 Application.Exit()
+                Exit Sub
             Else
                 MessageBox.Show("Print Job not Found")
                 Exit Sub
@@ -81,9 +84,9 @@ Module PrintJobModule
         ' "PDF".
         Dim tmpPJPDFdir As String
         If IsDBNull(pjPDFdir) Then
-            tmpPJPDFdir = Application.ExecutablePath
+            tmpPJPDFdir = Application.StartupPath
         ElseIf pjPDFdir = "" Then
-            tmpPJPDFdir = Application.ExecutablePath
+            tmpPJPDFdir = Application.StartupPath
         Else
             tmpPJPDFdir = pjPDFdir
         End If
@@ -129,6 +132,7 @@ Module PrintJobModule
             LoginDMS("Print Job Terminated")
             If PrintJobRequest Then
                 Application.Exit()
+                Exit Sub
             Else
                 MessageBox.Show("Print Job not Found")
                 Exit Sub
@@ -162,6 +166,7 @@ Module PrintJobModule
             LoginDMS("Print Job Terminated")
             If PrintJobRequest Then
                 Application.Exit()
+                Exit Sub
             Else
                 MessageBox.Show("Print Job not Found")
                 Exit Sub

@@ -24,7 +24,68 @@ Module Utilities
         DBConString = SiteInfo.DBConString
         LeftMargin = SiteInfo.LeftMargin
         RightMargin = SiteInfo.RightMargin
+        ' An unattended run names its print job as /PJ:name and asks for recalculation with
+        ' /RECALC; dbaAnalyzer then runs the job instead of the splash and the menus.
+        For Each Arg As String In My.Application.CommandLineArgs
+            If Arg.ToUpper.StartsWith("/PJ:") Then
+                PrintJobName = Arg.Substring(4)
+                PrintJobRequest = True
+                DisplayReportError = False
+            ElseIf Arg.ToUpper = "/RECALC" Then
+                ReCalcRequest = True
+            End If
+        Next
         LoginDMS(AnalyzerProg & " " & AnalyzerVersion & " Started")
+    End Sub
+
+    ''' <summary>
+    ''' The unattended run: the job named on the command line runs under a status form, and
+    ''' RunPrintJob ends the program. An error that stops the job is logged and ends the program
+    ''' too, so that no dialog waits for a user.
+    ''' </summary>
+    Friend Sub RunRequestedPrintJob()
+        PJStatusForm = New frmPJStatus
+        PJStatusForm.MdiParent = AnalyzerForm
+        PJStatusForm.Show()
+        Try
+            RunPrintJob()
+        Catch ex As Exception
+            LoginDMS("ERROR - Print Job " & PrintJobName & " " & ex.ToString)
+            LoginDMS("Print Job Terminated")
+            Application.Exit()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows one entry of ReportList in a preview window, as ViewLogRpt shows the log.
+    ''' ReportType and ReportSubType are set first, because the preview takes its ReportInUse key
+    ''' from them. The population reports read the growth figures, so those are worked out first.
+    ''' A report without pages says "No Data" instead.
+    ''' </summary>
+    Friend Sub PreviewReport(ByVal Entry As String)
+        Dim Item As String() = Entry.Split(","c)
+        Dim Rpt As GrapeCity.ActiveReports.SectionReport
+        Dim Preview As frmPrintPreview
+        ReportType = CInt(Item(0))
+        ReportSubType = CInt(Item(1))
+        If ReportInUse(ReportType, ReportSubType) Then
+            MsgBox("Report is already Open" & vbCrLf & "Please Close", MsgBoxStyle.OkOnly, "Report Already Open")
+            Exit Sub
+        End If
+        If ReportType = 1 Then GetPopGrow()
+        If ReportType = 6 Then GetMultiPopGrow()
+        Rpt = Activator.CreateInstance(Type.GetType("Analyzer_60_0." & Item(2)))
+        Rpt.Run(False)
+        ReportNoData = False
+        If Rpt.Document.Pages.Count = 0 Then
+            MessageBox.Show(Item(3) & " - No Data", "No Data", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            Preview = New frmPrintPreview
+            Preview.MdiParent = MainMenuForm.MdiParent
+            Preview.Text = Item(3)
+            Preview.rptViewer.Document = Rpt.Document
+            Preview.Show()
+        End If
     End Sub
 
     ''' <summary>
@@ -61,50 +122,107 @@ Module Utilities
         Return New String() {}
     End Function
 
-#Region " Report banners and growth (issue 10) "
+#Region " Report banners and growth "
 
-    ' Sets StatDbsline (and Elapse, AddressCheck) for StatsNbr (issue 10).
+    ''' <summary>
+    ''' The banner line of the reports of one snapshot: database, host, kind and date-time, read
+    ''' through GetSnapFields (SnapType as in the snapshot files). Row gives the caller the rest.
+    ''' </summary>
+    Private Function SnapBanner(ByVal SnapType As String, ByVal DBNbr As Long, ByVal Kind As String, Optional ByRef Row As DataRow = Nothing) As String
+        Row = ProcTable("GetSnapFields", "@SnapType", SnapType, "@DBNbr", DBNbr).Rows(0)
+        Return "Database " & Row("DBName").ToString & " on Host " & Row("HostName").ToString & ", " & Kind &
+            " Snapshot of " & Format(CDate(Row("SnapDateTime")), "yyyy-MM-dd HH:mm")
+    End Function
+
+    ''' <summary>
+    ''' Sets StatDbsline, Elapse and AddressCheck for StatsNbr.
+    ''' </summary>
     Friend Sub GetStatFields()
+        Dim Row As DataRow = Nothing
+        StatDbsline = SnapBanner("STATS", StatsNbr, "Statistics", Row)
+        Elapse = Row("Elapse").ToString
+        AddressCheck = Not IsDBNull(Row("AddressCheck")) AndAlso CBool(Row("AddressCheck"))
     End Sub
 
-    ' Sets PopDbsline for PopsNbr (issue 10).
     Friend Sub GetPopFields()
+        PopDbsline = SnapBanner("POP", PopsNbr, "Population")
     End Sub
 
-    ' Sets LevelDbsline for LevelsNbr (issue 10).
     Friend Sub GetLevelFields()
+        LevelDbsline = SnapBanner("LEVELS", LevelsNbr, "Levels")
     End Sub
 
-    ' Sets LoadDbsline for LoadsNbr (issue 10).
     Friend Sub GetLoadFields()
+        LoadDbsline = SnapBanner("LOADING", LoadsNbr, "Loading")
     End Sub
 
-    ' Sets SegDbsline for SegsNbr (issue 10).
     Friend Sub GetSegFields()
+        SegDbsline = SnapBanner("SEGS", SegsNbr, "Segments")
     End Sub
 
-    ' Population growth of the current database; sets Popgrowth (issue 10).
+    ''' <summary>
+    ''' Works out the growth per day of one snapshot's structures against the oldest snapshot of
+    ''' its database taken at most SiteInfo.Poprptdays days before it (CalcPopGrowth into
+    ''' PopGrowth, CalcSegGrowth into SegGrowth). False when there is no such snapshot.
+    ''' </summary>
+    Private Function CalcGrowth(ByVal ProcName As String, ByVal DBNbr As Long) As Boolean
+        If DBNbr = -1 Then Return False
+        Return CInt(ProcTable(ProcName, "@DBNbr", DBNbr, "@Days", SiteInfo.Poprptdays).Rows(0).Item(0)) > 0
+    End Function
+
+    ''' <summary>
+    ''' Population growth of the current database (PopsNbr); sets Popgrowth.
+    ''' </summary>
     Friend Sub GetPopGrow()
+        Popgrowth = CalcGrowth("CalcPopGrowth", PopsNbr)
     End Sub
 
-    ' Area growth of the current database; sets Areagrowth (issue 10).
+    ''' <summary>
+    ''' Area growth of the current database (SegsNbr); sets Areagrowth. Area and file growth come
+    ''' from the same segments snapshots, so CalcSegGrowth works out both.
+    ''' </summary>
     Friend Sub GetAreaGrow()
+        Areagrowth = CalcGrowth("CalcSegGrowth", SegsNbr)
     End Sub
 
-    ' File growth of the current database; sets SegGrowth (issue 10).
+    ''' <summary>
+    ''' File growth of the current database (SegsNbr); sets SegGrowth.
+    ''' </summary>
     Friend Sub GetSegGrow()
+        SegGrowth = CalcGrowth("CalcSegGrowth", SegsNbr)
     End Sub
 
-    ' Population growth across databases (issue 10).
+    ''' <summary>
+    ''' Works out ProcName for the newest snapshot (found by NewestProc) of every database, for
+    ''' the multi-database reports.
+    ''' </summary>
+    Private Sub CalcMultiGrowth(ByVal ProcName As String, ByVal NewestProc As String)
+        For Each Db As DataRow In ProcTable("PJDBs1", "@Param1", "").Rows
+            For Each Newest As DataRow In ProcTable(NewestProc, "@HostName", Db(0), "@DBName", Db(1)).Rows
+                CalcGrowth(ProcName, CLng(Newest(0)))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Population growth across databases.
+    ''' </summary>
     Friend Sub GetMultiPopGrow()
+        CalcMultiGrowth("CalcPopGrowth", "GetNewestDBNbrfromPopmast")
     End Sub
 
-    ' Set growth across databases (issue 10).
+    ''' <summary>
+    ''' Set (area) growth across databases.
+    ''' </summary>
     Friend Sub GetMultiSetGrow()
+        CalcMultiGrowth("CalcSegGrowth", "GetNewestDBNbrfromSegmast")
     End Sub
 
-    ' File growth across databases (issue 10).
+    ''' <summary>
+    ''' File growth across databases.
+    ''' </summary>
     Friend Sub GetMultiSegGrow()
+        CalcMultiGrowth("CalcSegGrowth", "GetNewestDBNbrfromSegmast")
     End Sub
 
 #End Region

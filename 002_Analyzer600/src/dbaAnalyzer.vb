@@ -31,6 +31,12 @@ Public Class dbaAnalyzer
         StatusBarPanel2.Text = Format(Now, "short date")
         InitializeAnalyzer()
         StatusBarPanel1.Text = "Analyzer Initialized"
+        ' A print job named on the command line skips the splash and the menus; it runs once the
+        ' window is up.
+        If PrintJobRequest Then
+            BeginInvoke(New MethodInvoker(AddressOf RunRequestedPrintJob))
+            Exit Sub
+        End If
 
 
         Splash = New frmSplash

@@ -1,11 +1,19 @@
 ''' <summary>
-''' Progress of a print job: RunPrintJob moves pbReports and writes Label3 and Label4.
-''' Shell: the form its callers open. The screen itself is still to be written.
+''' Progress of a print job: RunPrintJob moves pbReports and writes Label3 and Label4. An
+''' interactive run leaves it open at the end; closing it also closes the hidden frmPJRun, whose
+''' close handler and this form's bring the menu back.
 ''' </summary>
 Public Class frmPJStatus
 
     Private Sub frmPJStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = InitPoint
+        Label4.Text = "Running Print Job " & PrintJobName
+    End Sub
+
+    Private Sub frmPJStatus_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If PJRunForm IsNot Nothing Then
+            PJRunForm.Close()
+        End If
     End Sub
 
 End Class

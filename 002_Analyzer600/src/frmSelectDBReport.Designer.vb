@@ -19,14 +19,78 @@ Partial Class frmSelectDBReport
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.lblDatabase = New System.Windows.Forms.Label()
+        Me.lstReports = New System.Windows.Forms.ListBox()
+        Me.cmdView = New System.Windows.Forms.LinkLabel()
+        Me.cmdBack = New System.Windows.Forms.LinkLabel()
+        Me.cmdMainMenu = New System.Windows.Forms.LinkLabel()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(20, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Select a Report for"
+        '
+        'lblDatabase
+        '
+        Me.lblDatabase.Location = New System.Drawing.Point(130, 15)
+        Me.lblDatabase.Name = "lblDatabase"
+        Me.lblDatabase.Size = New System.Drawing.Size(540, 20)
+        '
+        'lstReports
+        '
+        Me.lstReports.Location = New System.Drawing.Point(20, 45)
+        Me.lstReports.Name = "lstReports"
+        Me.lstReports.Size = New System.Drawing.Size(400, 342)
+        '
+        'cmdView
+        '
+        Me.cmdView.AutoSize = True
+        Me.cmdView.Location = New System.Drawing.Point(450, 45)
+        Me.cmdView.Name = "cmdView"
+        Me.cmdView.TabStop = True
+        Me.cmdView.Text = "View Report"
+        '
+        'cmdBack
+        '
+        Me.cmdBack.AutoSize = True
+        Me.cmdBack.Location = New System.Drawing.Point(450, 405)
+        Me.cmdBack.Name = "cmdBack"
+        Me.cmdBack.TabStop = True
+        Me.cmdBack.Text = "Select Database"
+        '
+        'cmdMainMenu
+        '
+        Me.cmdMainMenu.AutoSize = True
+        Me.cmdMainMenu.Location = New System.Drawing.Point(590, 405)
+        Me.cmdMainMenu.Name = "cmdMainMenu"
+        Me.cmdMainMenu.TabStop = True
+        Me.cmdMainMenu.Text = "Main Menu"
         '
         'frmSelectDBReport
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(696, 446)
+        Me.Controls.Add(Me.cmdMainMenu)
+        Me.Controls.Add(Me.cmdBack)
+        Me.Controls.Add(Me.cmdView)
+        Me.Controls.Add(Me.lstReports)
+        Me.Controls.Add(Me.lblDatabase)
+        Me.Controls.Add(Me.Label1)
         Me.Name = "frmSelectDBReport"
         Me.Text = "Database Reports"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblDatabase As System.Windows.Forms.Label
+    Friend WithEvents lstReports As System.Windows.Forms.ListBox
+    Friend WithEvents cmdView As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmdBack As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmdMainMenu As System.Windows.Forms.LinkLabel
 End Class
