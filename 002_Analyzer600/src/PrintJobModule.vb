@@ -332,6 +332,9 @@ Module PrintJobModule
             Application.DoEvents()
 
             Print_Report(tmpHost, tmpDB)
+            ' A report without rows sets ReportNoData, which only a preview reads; a job goes by
+            ' page counts, so the flag is cleared here or the next View Log would call the log empty.
+            ReportNoData = False
 
             ' Type 6 rows after the first database return from Print_Report without producing
             ' anything, so they are not counted. This keeps ReportProgress in step with

@@ -57,13 +57,33 @@ Module Utilities
     End Sub
 
     ''' <summary>
-    ''' Shows one entry of ReportList in a preview window, as ViewLogRpt shows the log.
+    ''' Lists by name, in a report screen's list box, the ReportList entries whose type is one of
+    ''' Types (for example "01234"); the entries are returned in the order of the list.
+    ''' </summary>
+    Friend Function ListReports(ByVal lst As ListBox, ByVal Types As String) As List(Of String)
+        Dim Entries As New List(Of String)
+        For Each Entry As String In ReportList
+            If Types.Contains(Entry.Split(","c)(0)) Then
+                Entries.Add(Entry)
+                lst.Items.Add(Entry.Split(","c)(3))
+            End If
+        Next
+        Return Entries
+    End Function
+
+    ''' <summary>
+    ''' Shows the chosen entry of a report screen's list in a preview window, as ViewLogRpt shows
+    ''' the log.
     ''' ReportType and ReportSubType are set first, because the preview takes its ReportInUse key
     ''' from them. The population reports read the growth figures, so those are worked out first.
     ''' A report without pages says "No Data" instead.
     ''' </summary>
-    Friend Sub PreviewReport(ByVal Entry As String)
-        Dim Item As String() = Entry.Split(","c)
+    Friend Sub PreviewReport(ByVal Entries As List(Of String), ByVal Index As Integer)
+        If Index = -1 Then
+            MessageBox.Show("You must select a Report", "No Report", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        Dim Item As String() = Entries(Index).Split(","c)
         Dim Rpt As GrapeCity.ActiveReports.SectionReport
         Dim Preview As frmPrintPreview
         ReportType = CInt(Item(0))

@@ -7,7 +7,6 @@ Public Class frmPJStatus
 
     Private Sub frmPJStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = InitPoint
-        Label4.Text = "Running Print Job " & PrintJobName
     End Sub
 
     Private Sub frmPJStatus_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed

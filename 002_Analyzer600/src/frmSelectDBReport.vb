@@ -7,25 +7,16 @@ Public Class frmSelectDBReport
     ''' <summary>
     ''' The ReportList entry of each line of lstReports, in the same order.
     ''' </summary>
-    Dim Entries As New List(Of String)
+    Dim Entries As List(Of String)
 
     Private Sub frmSelectDBReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = InitPoint
         lblDatabase.Text = DBName & " on " & HostName
-        For Each Entry As String In ReportList
-            If CInt(Entry.Split(","c)(0)) <= 4 Then
-                Entries.Add(Entry)
-                lstReports.Items.Add(Entry.Split(","c)(3))
-            End If
-        Next
+        Entries = ListReports(lstReports, "01234")
     End Sub
 
     Private Sub cmdView_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles cmdView.LinkClicked
-        If lstReports.SelectedIndex = -1 Then
-            MessageBox.Show("You must select a Report", "No Report", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        PreviewReport(Entries(lstReports.SelectedIndex))
+        PreviewReport(Entries, lstReports.SelectedIndex)
     End Sub
 
     Private Sub cmdBack_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles cmdBack.LinkClicked
