@@ -41,6 +41,7 @@ Public Class ReportTests
         Dim FileName As String = Path.GetTempFileName
         File.WriteAllLines(FileName, Lines)
         LoadFile(FileName, New ProgressBar)
+        File.Delete(FileName)
     End Sub
 
     Private Shared Function Values(ParamArray Boxes As GrapeCity.ActiveReports.SectionReportModel.TextBox()) As String
@@ -146,7 +147,7 @@ Public Class ReportTests
     ''' <summary>
     ''' A job for All databases to PDF, defined in Maintain Print Jobs and run from Run Print Job:
     ''' each database gets its reports under ReportPdfs, the multi-database one only the first; a
-    ''' report without data is logged. Saving under a new name renames the job; Delete removes it.
+    ''' report without data gets the placeholder page (EmptyReport set). Saving under a new name renames the job; Delete removes it.
     ''' </summary>
     <Fact>
     Public Sub PrintJobForAllDatabasesWritesPdfs()
@@ -171,16 +172,16 @@ Public Class ReportTests
             Click(Menu, "btnChoice2")
             Assert.Equal({"NIGHTLY"}, Menu.PJRun.cboJobs.Items.Cast(Of String))
             Menu.PJRun.cboJobs.Text = "NIGHTLY"
+            SiteInfo.EmptyReport = True
             Click(Menu.PJRun, "cmdRun")
             Assert.Equal("Printing Report 5 of 5", PJStatusForm.Label3.Text)
             Assert.Equal("Print Job Completed", PJStatusForm.Label4.Text)
             Dim RunDir As String = Directory.GetDirectories(Path.Combine(Dir, "ReportPdfs")).Single
             Assert.Equal({"VFDetailMulti.pdf", "VFDetailReport.pdf", "WastedSpaceReport.pdf"},
                          Directory.GetFiles(Path.Combine(RunDir, "HOSTA", "PRODDB")).Select(Function(F) Path.GetFileName(F)).OrderBy(Function(F) F))
-            Assert.Equal({"WastedSpaceReport.pdf"}, Directory.GetFiles(Path.Combine(RunDir, "HOSTA", "TESTDB")).Select(Function(F) Path.GetFileName(F)))
-            Dim Log As String = File.ReadAllText(DMSLogFileName)
-            Assert.Contains("Variable Format Detail Report - No Data", Log)
-            Assert.Contains("NIGHTLY printed 5 Reports", Log)
+            Assert.Equal({"VFDetailReport.pdf", "WastedSpaceReport.pdf"},
+                         Directory.GetFiles(Path.Combine(RunDir, "HOSTA", "TESTDB")).Select(Function(F) Path.GetFileName(F)).OrderBy(Function(F) F))
+            Assert.Contains("NIGHTLY printed 5 Reports", File.ReadAllText(DMSLogFileName))
             PJStatusForm.Close()
             Assert.True(Menu.Visible)
 
@@ -196,6 +197,7 @@ Public Class ReportTests
             Click(Maint, "cmdDelete")
             Assert.Empty(Maint.lstJobs.Items)
             Menu.Close()
+            Directory.Delete(Dir, True)
         End Using
     End Sub
 
@@ -228,6 +230,7 @@ Public Class ReportTests
             Assert.Contains("Print Job NIGHTLY Completed", Log)
             Assert.Contains("ERROR - Print Job Find Exception - NOSUCH", Log)
             Assert.True(File.Exists(Path.Combine(Directory.GetDirectories(Path.Combine(Dir, "ReportPdfs")).Single, "HOSTA", "PRODDB", "WastedSpaceReport.pdf")))
+            Directory.Delete(Dir, True)
         End Using
     End Sub
 
