@@ -455,7 +455,7 @@ AS
     DELETE FROM PopGrowth WHERE Pg_DBNbr = @DBNbr
     INSERT INTO PopGrowth (Pg_DBNbr, Pg_StrNbr, Pg_Section, Pg_Growth)
         SELECT @DBNbr, n.Pop_StrNbr, n.Pop_Section,
-            (n.Pop_Current_Population - o.Pop_Current_Population) * 1440.0 / DATEDIFF(minute, @OldTime, @Time)
+            (n.Pop_Current_Population - o.Pop_Current_Population) * 86400.0 / DATEDIFF(second, @OldTime, @Time)
         FROM Population n JOIN Population o ON o.Pop_DBNbr = @Old AND o.Pop_StrNbr = n.Pop_StrNbr AND o.Pop_Section = n.Pop_Section
         WHERE n.Pop_DBNbr = @DBNbr
     SELECT COUNT(*) AS Structures FROM PopGrowth WHERE Pg_DBNbr = @DBNbr
@@ -474,8 +474,8 @@ AS
     DELETE FROM SegGrowth WHERE Sg_DBNbr = @DBNbr
     INSERT INTO SegGrowth (Sg_DBNbr, Sg_StrNbr, Sg_Section, Sg_AreaGrowth, Sg_SegGrowth)
         SELECT @DBNbr, n.Seg_StrNbr, n.Seg_Section,
-            (n.Seg_Allocated_UserAreas - o.Seg_Allocated_UserAreas) * 1440.0 / DATEDIFF(minute, @OldTime, @Time),
-            (n.Seg_Inuse_Segments - o.Seg_Inuse_Segments) * 1440.0 / DATEDIFF(minute, @OldTime, @Time)
+            (n.Seg_Allocated_UserAreas - o.Seg_Allocated_UserAreas) * 86400.0 / DATEDIFF(second, @OldTime, @Time),
+            (n.Seg_Inuse_Segments - o.Seg_Inuse_Segments) * 86400.0 / DATEDIFF(second, @OldTime, @Time)
         FROM Segments n JOIN Segments o ON o.Seg_DBNbr = @Old AND o.Seg_StrNbr = n.Seg_StrNbr AND o.Seg_Section = n.Seg_Section
         WHERE n.Seg_DBNbr = @DBNbr
     SELECT COUNT(*) AS Structures FROM SegGrowth WHERE Sg_DBNbr = @DBNbr

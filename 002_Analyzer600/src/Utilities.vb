@@ -73,10 +73,9 @@ Module Utilities
 
     ''' <summary>
     ''' Shows the chosen entry of a report screen's list in a preview window, as ViewLogRpt shows
-    ''' the log.
-    ''' ReportType and ReportSubType are set first, because the preview takes its ReportInUse key
-    ''' from them. The population reports read the growth figures, so those are worked out first.
-    ''' A report without pages says "No Data" instead.
+    ''' the log. ReportType and ReportSubType are set first, because the preview takes its
+    ''' ReportInUse key from them. The population reports read the growth figures, so those are
+    ''' worked out first. A report without pages says "No Data" instead.
     ''' </summary>
     Friend Sub PreviewReport(ByVal Entries As List(Of String), ByVal Index As Integer)
         If Index = -1 Then
@@ -96,6 +95,7 @@ Module Utilities
         If ReportType = 6 Then GetMultiPopGrow()
         Rpt = Activator.CreateInstance(Type.GetType("Analyzer_60_0." & Item(2)))
         Rpt.Run(False)
+        ' This goes by the page count; the flag a report without rows sets is cleared for the next.
         ReportNoData = False
         If Rpt.Document.Pages.Count = 0 Then
             MessageBox.Show(Item(3) & " - No Data", "No Data", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -73,16 +73,19 @@ Public Class ReportTests
     ''' Records remaining are the free slots' space at the average, minimum and maximum record
     ''' size; days left divide them by the growth per day, worked out against the oldest population
     ''' snapshot within Poprptdays (30) days. A database with one population snapshot has no growth
-    ''' and no days.
+    ''' and no days; area and file growth come from the segments snapshots the same way.
     ''' </summary>
     <Fact>
     Public Sub VariableFormatDetailWorksOutRecordsAndDaysLeft()
         Using Sql As New SqlStandIn("Analyzer", "Analyzer.sql")
             Start(Sql, Pop("PRODDB", "2025-11-01", 0), Pop("PRODDB", "2026-01-01", 1000), Pop("PRODDB", "2026-01-11", 1050),
-                  Pop("TESTDB", "2026-01-11", 1050))
+                  Pop("TESTDB", "2026-01-11", 1050), {"0,0", "1,0,2026-01-01,08:00,HOSTA,PRODDB,0,SEGS", "2,0,1,0,1000,800,700,5,1"},
+                  {"0,0", "1,0,2026-01-11,08:00,HOSTA,PRODDB,0,SEGS", "2,0,1,0,1000,820,710,6,1"})
             SetDefaultSnaps("HOSTA", "PRODDB")
             GetPopGrow()
             Assert.True(Popgrowth)
+            GetAreaGrow()
+            Assert.True(Areagrowth)
             Dim Rpt As New arVFDet
             Rpt.Run(False)
             Assert.Equal("CUST 250 400 100 50 80 20", Values(Rpt.Field2, Rpt.Field11, Rpt.Field12, Rpt.Field13, Rpt.Field14, Rpt.Field15, Rpt.Field16))
@@ -91,6 +94,8 @@ Public Class ReportTests
             SetDefaultSnaps("HOSTA", "TESTDB")
             GetPopGrow()
             Assert.False(Popgrowth)
+            GetSegGrow()
+            Assert.False(SegGrowth)
             Rpt = New arVFDet
             Rpt.Run(False)
             Assert.Equal("250 400 100   ", Values(Rpt.Field11, Rpt.Field12, Rpt.Field13, Rpt.Field14, Rpt.Field15, Rpt.Field16))
