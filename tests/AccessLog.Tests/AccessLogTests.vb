@@ -240,6 +240,11 @@ Public Class AccessLogTests
         Assert.Equal({"DBA", "PROGA 2 14:01-14:03", "PROGB 1 14:02-14:02", "DBB", "PROGA 1 14:04-14:04"}, Lines)
         Assert.Equal(ReportSortOrder, Rpt.txtSortOrder.Value)
         Assert.Equal(1, Rpt.Document.Pages.Count)
+        ' The page shows each group's heading and ends with the page footer's page number.
+        Dim Shown As String = String.Join("|", Rpt.Document.Pages(0).Items.Select(Function(i) i.Text))
+        Assert.Contains("|Host:|SUMMARY|Database:|DBA|PROGA|2|", Shown)
+        Assert.Contains("|Database:|DBB|PROGA|1|", Shown)
+        Assert.EndsWith("|Page|1", Shown)
     End Sub
 
     <Fact>
