@@ -1415,10 +1415,11 @@ Module PrintJobModule
 
     ''' <summary>
     ''' Picks the newest statistics, population, level, loading and segment snapshot numbers for one
-    ''' database. A kind with no snapshot is set to -1 and its field loader is not called.
-    ''' Print_Report reads PopsNbr = -1 as "no population snapshot".
+    ''' database. A kind with no snapshot is set to -1 and its field loader is not called, so its
+    ''' banner line stays empty. Print_Report reads PopsNbr = -1 as "no population snapshot".
     ''' </summary>
     Public Sub SetDefaultSnaps(ByVal HostName As String, ByVal dbName As String)
+        StatDbsline = "" : PopDbsline = "" : LevelDbsline = "" : LoadDbsline = "" : SegDbsline = ""
         Dim scmd As SqlClient.SqlCommand
         Dim sdr As SqlClient.SqlDataReader
         Dim scon As SqlClient.SqlConnection

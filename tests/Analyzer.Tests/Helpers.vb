@@ -86,6 +86,21 @@ Module Helpers
         Return If(Field Is Nothing, "", CStr(Field.GetValue(F)))
     End Function
 
+    ''' <summary>
+    ''' The text a PDF file shows: each page stream PDFsharp writes (Length, then FlateDecode) is
+    ''' inflated past its two zlib header bytes; the text stands there between parentheses.
+    ''' </summary>
+    Function PdfText(ByVal FileName As String) As String
+        Dim Bytes As Byte() = IO.File.ReadAllBytes(FileName)
+        Dim Shown As New Text.StringBuilder
+        For Each M As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Text.Encoding.GetEncoding(28591).GetString(Bytes), "/Length (\d+)/Filter/FlateDecode>>\r?\nstream\r?\n")
+            Using Inflate As New IO.Compression.DeflateStream(New IO.MemoryStream(Bytes, M.Index + M.Length + 2, CInt(M.Groups(1).Value) - 2), IO.Compression.CompressionMode.Decompress)
+                Shown.Append(New IO.StreamReader(Inflate, Text.Encoding.GetEncoding(1252)).ReadToEnd)
+            End Using
+        Next
+        Return Shown.ToString
+    End Function
+
     Function AllControls(ByVal Parent As Control) As List(Of Control)
         Dim All As New List(Of Control)
         For Each C As Control In Parent.Controls

@@ -152,7 +152,8 @@ Public Class ReportTests
     ''' <summary>
     ''' A job for All databases to PDF, defined in Maintain Print Jobs and run from Run Print Job:
     ''' each database gets its reports under ReportPdfs, the multi-database one only the first; a
-    ''' report without data gets the placeholder page (EmptyReport set). Saving under a new name renames the job; Delete removes it.
+    ''' report without data gets the placeholder page (EmptyReport set) with no other database's
+    ''' banner. Saving under a new name renames the job; Delete removes it.
     ''' </summary>
     <Fact>
     Public Sub PrintJobForAllDatabasesWritesPdfs()
@@ -186,6 +187,13 @@ Public Class ReportTests
                          Directory.GetFiles(Path.Combine(RunDir, "HOSTA", "PRODDB")).Select(Function(F) Path.GetFileName(F)).OrderBy(Function(F) F))
             Assert.Equal({"VFDetailReport.pdf", "WastedSpaceReport.pdf"},
                          Directory.GetFiles(Path.Combine(RunDir, "HOSTA", "TESTDB")).Select(Function(F) Path.GetFileName(F)).OrderBy(Function(F) F))
+            ' Each database's pages carry its own banner; TESTDB has no population snapshot, so its
+            ' placeholder names no database rather than PRODDB's.
+            Assert.Contains("(Database PRODDB on Host HOSTA, Statistics Snapshot of 2026-01-10 08:00)", PdfText(Path.Combine(RunDir, "HOSTA", "PRODDB", "WastedSpaceReport.pdf")))
+            Assert.Contains("(Database TESTDB on Host HOSTA, Statistics Snapshot of 2026-01-10 08:00)", PdfText(Path.Combine(RunDir, "HOSTA", "TESTDB", "WastedSpaceReport.pdf")))
+            Dim Blank As String = PdfText(Path.Combine(RunDir, "HOSTA", "TESTDB", "VFDetailReport.pdf"))
+            Assert.Contains("(Variable Format Detail Report)", Blank)
+            Assert.DoesNotContain("PRODDB", Blank)
             Assert.Contains("NIGHTLY printed 5 Reports", File.ReadAllText(DMSLogFileName))
             PJStatusForm.Close()
             Assert.True(Menu.Visible)
