@@ -190,4 +190,32 @@ Public Class AnalyzerTests
         Menu.Close()
     End Sub
 
+    ''' <summary>
+    ''' Cancel on the command screen after a Continue round deletes the file and closes the screen;
+    ''' the menu comes back.
+    ''' </summary>
+    <Fact>
+    Public Sub CancelDeletesTheParameterFile()
+        FirstStart()
+        Dim ParamFile As String = Path.Combine(NewFolder(), "cancel.txt")
+        Dim Menu As frmMainMenu = NewMenu()
+        Click(Menu, "btnUtil")
+        Click(Menu, "btnChoice4")
+        Menu.Param01.txtFileName.Text = ParamFile
+        Click(Menu.Param01, "btnContinue")
+        Menu.Param03.lstTypes.SelectedItem = "POP"
+        Click(Menu.Param03, "btnContinue")
+        Menu.Param04.txtDBName.Text = "(PROD)PRODDB ON DISK"
+        Click(Menu.Param04, "btnContinue")
+        Menu.Param03.lstTypes.SelectedItem = "POP"
+        Click(Menu.Param03, "btnContinue")
+        Dim Param04 As frmParameter04 = Menu.Param04
+        Click(Param04, "btnCancel")
+
+        Assert.False(File.Exists(ParamFile))
+        Assert.True(Param04.IsDisposed)
+        Assert.True(Menu.Visible)
+        Menu.Close()
+    End Sub
+
 End Class
