@@ -111,6 +111,9 @@ Public Class dbaMonitor
     End Sub
 
     Private Sub mnuTuning_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTuning.Click
+        ' An open tuning menu, shown or hidden behind one of its windows, is not loaded twice: a
+        ' second Load would save the flags the first one already cleared.
+        If TuningMain IsNot Nothing AndAlso Not TuningMain.IsDisposed Then TuningMain.Activate() : Exit Sub
         TuningMain = New frmTuningMain
         TuningMain.MdiParent = Me
         TuningMain.Show()

@@ -2,16 +2,17 @@ Public Class TuningTests
 
     <Fact>
     Public Sub ClosingTheTuningMenuRestoresFlagsAndTimer()
-        NewDataFile()
         Dim Main As New dbaMonitor
-        MonitorForm = Main
-        Main.Timer1.Start()
+        Main.Show()
+        NewDataFile()
         alActive = True
         admActive = True
         grphActive = False
         psActive = True
-        Main.TuningMain = New frmTuningMain
-        Main.TuningMain.Show()
+        ' Tuning chosen twice loads one menu, which keeps the flags it saved.
+        Click(Main, "mnuTuning_Click")
+        Click(Main, "mnuTuning_Click")
+        Assert.Single(Main.MdiChildren.OfType(Of frmTuningMain))
         Assert.False(alActive Or admActive Or psActive Or Main.Timer1.Enabled)
         Main.TuningMain.Close()
         Assert.True(alActive And admActive And psActive And Main.Timer1.Enabled)
