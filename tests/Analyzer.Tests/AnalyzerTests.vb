@@ -148,36 +148,48 @@ Public Class AnalyzerTests
     End Sub
 
     ''' <summary>
+    ''' The main menu after Utilities, Build Parameter File and Continue with FileName, at the list
+    ''' of command types.
+    ''' </summary>
+    Private Shared Function StartParameterFile(ByVal FileName As String) As frmMainMenu
+        FirstStart()
+        Dim Menu As frmMainMenu = NewMenu()
+        Click(Menu, "btnUtil")
+        Click(Menu, "btnChoice4")
+        Menu.Param01.txtFileName.Text = FileName
+        Click(Menu.Param01, "btnContinue")
+        Return Menu
+    End Function
+
+    ''' <summary>Chooses the command type and continues to its command screen.</summary>
+    Private Shared Sub Command(ByVal Menu As frmMainMenu, ByVal Type As String)
+        Menu.Param03.lstTypes.SelectedItem = Type
+        Click(Menu.Param03, "btnContinue")
+    End Sub
+
+    ''' <summary>
     ''' POP with an include list (first without a database name), BIGBUFFER refused at 0 and taken
     ''' at 500, then a WFL line over 70 characters, which is continued on a second line.
     ''' </summary>
     <Fact>
     Public Sub ParameterFileHoldsSeveralCommands()
-        FirstStart()
         Dim ParamFile As String = Path.Combine(NewFolder(), "params.txt")
-        Dim Menu As frmMainMenu = NewMenu()
-        Click(Menu, "btnUtil")
-        Click(Menu, "btnChoice4")
-        Menu.Param01.txtFileName.Text = ParamFile
-        Click(Menu.Param01, "btnContinue")
+        Dim Menu As frmMainMenu = StartParameterFile(ParamFile)
 
-        Menu.Param03.lstTypes.SelectedItem = "POP"
-        Click(Menu.Param03, "btnContinue")
+        Command(Menu, "POP")
         Menu.Param04.ckStrIncl.Checked = True
         Menu.Param04.txtStructList.Text = "CUSTOMER, ORDERS"
         Assert.Equal({": You must enter a Database Title"}, WithDialogs(Sub() Click(Menu.Param04, "btnContinue")))
         Menu.Param04.txtDBName.Text = "(prod)proddb on disk"
         Click(Menu.Param04, "btnContinue")
 
-        Menu.Param03.lstTypes.SelectedItem = "BIGBUFFER"
-        Click(Menu.Param03, "btnContinue")
+        Command(Menu, "BIGBUFFER")
         Menu.Param04.txtBuffer.Text = "0"
         Assert.Equal({"Invalid Buffersize Value: You Must Enter a Value between 1 and 999"}, WithDialogs(Sub() Click(Menu.Param04, "btnContinue")))
         Menu.Param04.txtBuffer.Text = "500"
         Click(Menu.Param04, "btnContinue")
 
-        Menu.Param03.lstTypes.SelectedItem = "WFL"
-        Click(Menu.Param03, "btnContinue")
+        Command(Menu, "WFL")
         Menu.Param04.txtDBName.Text = "(PROD)PRODDB ON DISK"
         Menu.Param04.txtCommand.Text = "RUN (PROD)OBJECT/REORG/NIGHTLY(""PRODDB"", 500, TRUE) ON DISK; QUEUE = 3"
         Click(Menu.Param04, "btnDone")
@@ -196,19 +208,12 @@ Public Class AnalyzerTests
     ''' </summary>
     <Fact>
     Public Sub CancelDeletesTheParameterFile()
-        FirstStart()
         Dim ParamFile As String = Path.Combine(NewFolder(), "cancel.txt")
-        Dim Menu As frmMainMenu = NewMenu()
-        Click(Menu, "btnUtil")
-        Click(Menu, "btnChoice4")
-        Menu.Param01.txtFileName.Text = ParamFile
-        Click(Menu.Param01, "btnContinue")
-        Menu.Param03.lstTypes.SelectedItem = "POP"
-        Click(Menu.Param03, "btnContinue")
+        Dim Menu As frmMainMenu = StartParameterFile(ParamFile)
+        Command(Menu, "POP")
         Menu.Param04.txtDBName.Text = "(PROD)PRODDB ON DISK"
         Click(Menu.Param04, "btnContinue")
-        Menu.Param03.lstTypes.SelectedItem = "POP"
-        Click(Menu.Param03, "btnContinue")
+        Command(Menu, "POP")
         Dim Param04 As frmParameter04 = Menu.Param04
         Click(Param04, "btnCancel")
 
