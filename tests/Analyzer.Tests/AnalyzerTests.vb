@@ -223,4 +223,24 @@ Public Class AnalyzerTests
         Menu.Close()
     End Sub
 
+    ''' <summary>
+    ''' Support > Web Site hands the address to the desktop's opener, xdg-open, which passes it to
+    ''' $BROWSER when no desktop is set.
+    ''' </summary>
+    <Fact>
+    Public Sub WebSiteOpensTheAddress()
+        Dim Dir As String = NewFolder()
+        Dim Opened As String = Path.Combine(Dir, "opened.txt")
+        Dim Browser As String = Path.Combine(Dir, "browser.sh")
+        File.WriteAllText(Browser, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Opened & """" & vbLf)
+        Shell("chmod +x """ & Browser & """", AppWinStyle.Hide, True)
+        Environment.SetEnvironmentVariable("BROWSER", Browser)
+        Click(New dbaAnalyzer, "mnuWebSite")
+        Dim Until As Date = Now.AddSeconds(10)
+        While Not (File.Exists(Opened) AndAlso New FileInfo(Opened).Length > 0) AndAlso Now < Until
+            Threading.Thread.Sleep(100)
+        End While
+        Assert.Equal({"http://www.vendor.example"}, File.ReadAllLines(Opened))
+    End Sub
+
 End Class

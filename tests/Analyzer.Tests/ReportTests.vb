@@ -235,9 +235,7 @@ Public Class ReportTests
             MyDataSet.WriteXml(Path.Combine(ExeDir, "SiteInfo60.xml"), XmlWriteMode.WriteSchema)
             File.Delete(Path.Combine(ExeDir, "AnalyzerLog.txt"))
             For Each Job As String In {"NIGHTLY", "NOSUCH"}
-                Using Prog As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(ExeDir, "Analyzer600.exe") & """ /PJ:" & Job) With {.UseShellExecute = False})
-                    Assert.True(Prog.WaitForExit(60000))
-                End Using
+                Assert.Equal(0, Shell("mono """ & Path.Combine(ExeDir, "Analyzer600.exe") & """ /PJ:" & Job, AppWinStyle.Hide, True, 60000))
             Next
             Dim Log As String = File.ReadAllText(Path.Combine(ExeDir, "AnalyzerLog.txt"))
             Assert.Contains("Print Job NIGHTLY Completed", Log)

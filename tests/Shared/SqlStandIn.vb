@@ -1,6 +1,6 @@
 ' Test fixture: starts the SQL Server stand-in (stubs/SqlServer, built beforehand) with "dotnet" on a
 ' free loopback port, with a new temporary data folder and the given database scripts; Dispose stops
-' it and deletes the folder. Linked into the test projects that need a database.
+' it and deletes the folder. Built as its own library for the test projects that need a database.
 Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
