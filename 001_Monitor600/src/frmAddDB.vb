@@ -123,8 +123,9 @@ Public Class frmAddDB
 
 
                 ' Editing writes straight into the existing row, so no separate Add step is
-                ' needed.
+                ' needed. BeginEdit holds the key check until EndEdit below.
                 MyRow = MyDataSet.Tables("Databases").Rows(EditingRow)
+                MyRow.BeginEdit()
                 MyRow.Item("DBHost") = Me.txtHost.Text.ToUpper
                 MyRow.Item("DBUsercode") = Me.txtUserCode.Text.ToUpper
                 MyRow.Item("DBName") = Me.txtName.Text.ToUpper
@@ -141,6 +142,16 @@ Public Class frmAddDB
                     Me.txtRDBFunc.Text = ""
                 End If
                 MyRow.Item("RDBLibFunctionName") = Me.txtRDBFunc.Text.ToUpper
+
+                Try
+                    ' As in the add branch, an edit that matches another entry is reported as a
+                    ' duplicate; the row keeps its old values and the dialog stays open.
+                    MyRow.EndEdit()
+                Catch ex As System.Data.ConstraintException
+                    MyRow.CancelEdit()
+                    MessageBox.Show("Duplicate Database, Not Changed", "Duplicate Entry")
+                    Return
+                End Try
 
                 ' AcceptChanges commits every pending change in the table, not just this row, and
                 ' leaves all rows Unchanged. The add branch does not call it, so a new row keeps

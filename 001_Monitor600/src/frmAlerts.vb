@@ -185,11 +185,12 @@ Public Class frmAlerts
     ''' </summary>
     Private Sub btnDone_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles btnDone.LinkClicked
 
-        Dim til As Integer
-        Dim tit As Integer
+        Dim til As Integer = 30
+        Dim tit As Integer = 10
 
 
-        ' A blank box is not parsed, leaving its value at 0 for the comparisons below.
+        ' A blank box is not parsed, leaving the default it is saved with below (30 and 10) for
+        ' the comparisons.
         If txtWarnTime.Text <> "" Then
 
             Try
@@ -213,9 +214,7 @@ Public Class frmAlerts
 
         End If
 
-        ' With a warning time of 30 and an interval of 10 the check passes; 5 and 10 fails. If
-        ' both boxes are blank, 0 < 0 is false and the interval check below flags the interval
-        ' instead.
+        ' With a warning time of 30 and an interval of 10 the check passes; 5 and 10 fails.
         If til < tit Then
             EP.SetError(txtWarnTime, "Warning Time must be greater than Interval Time")
         Else
@@ -495,6 +494,9 @@ Public Class frmAlerts
 
             MessageBox.Show(ae.ToString())
 
+        Finally
+            If MyMailMessage IsNot Nothing Then MyMailMessage.Dispose()
+            If MySmtpClient IsNot Nothing Then MySmtpClient.Dispose()
         End Try
 
 

@@ -204,32 +204,38 @@ Public Class frmStructPhy
         Dim OutName As String
 
         MonitorForm.Timer1.Stop()
-        MonitorForm.StatusBarPanel1.Text = "Saving Structure Physical Screen to Excel File"
-        Dim ExePath As String = System.Windows.Forms.Application.ExecutablePath
-        Dim AdmPath As String
-        Dim Loc As Integer
+        Try
+            MonitorForm.StatusBarPanel1.Text = "Saving Structure Physical Screen to Excel File"
+            Dim ExePath As String = System.Windows.Forms.Application.ExecutablePath
+            Dim AdmPath As String
+            Dim Loc As Integer
 
-        ' Extract only the path from the Application Path
+            ' Extract only the path from the Application Path
 
-        Loc = ExePath.LastIndexOf("\")
-        AdmPath = ExePath.Substring(0, Loc + 1) + "\ADM"
+            Loc = ExePath.LastIndexOf("\")
+            AdmPath = ExePath.Substring(0, Loc + 1) + "\ADM"
 
-        ' Check to see if the Directory exists. If it does fine. If not create it
+            ' Check to see if the Directory exists. If it does fine. If not create it
 
-        If IO.Directory.Exists(AdmPath) Then
-        Else
-            IO.Directory.CreateDirectory(AdmPath)
-        End If
+            If IO.Directory.Exists(AdmPath) Then
+            Else
+                IO.Directory.CreateDirectory(AdmPath)
+            End If
 
-        ' The file name is timestamped to the second, so saves in the same second write the same
-        ' file.
-        OutName = AdmPath + "\StructPhy " + Format(DateTime.Now, "yyyyMMddHHmmss") + ".xls"
-        admChangePending = True
-        fg.SaveGrid(OutName, C1.Win.C1FlexGrid.FileFormatEnum.Excel)
-        admChangePending = False
-        MonitorForm.StatusBarPanel1.Text = ""
-        MonitorForm.Timer1.Start()
-
+            ' The file name is timestamped to the second, so saves in the same second write the same
+            ' file.
+            OutName = AdmPath + "\StructPhy " + Format(DateTime.Now, "yyyyMMddHHmmss") + ".xls"
+            admChangePending = True
+            fg.SaveGrid(OutName, C1.Win.C1FlexGrid.FileFormatEnum.Excel)
+        Catch ex As Exception
+            ' A save that fails is logged and shown; the refresh goes on after it.
+            ExceptionLogger(ex)
+            UnExpectedError()
+        Finally
+            admChangePending = False
+            MonitorForm.StatusBarPanel1.Text = ""
+            MonitorForm.Timer1.Start()
+        End Try
     End Sub
 
     Private Sub fg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -171,21 +171,28 @@ Public Class frmStructUse
 
     Private Sub miExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miExcel.Click
         MonitorForm.Timer1.Stop()
-        MonitorForm.StatusBarPanel1.Text = "Saving Structure Usage Screen to Excel File"
-        Dim SaveFileName As String
-        Dim path As String = System.Windows.Forms.Application.ExecutablePath
-        Dim i As Integer = path.LastIndexOf("\")
-        Dim path2 As String = path.Substring(0, i + 1) + "\ADM"
-        If System.IO.Directory.Exists(path2) Then
-        Else
-            System.IO.Directory.CreateDirectory(path2)
-        End If
-        ' The stamp resolves to the second, so two saves in the same second share a file name.
-        SaveFileName = path2 + "\StructUse " + Format(Date.Now, "yyyyMMddHHmmss") + ".xls"
-        admChangePending = True
-        fg.SaveGrid(SaveFileName, FileFormatEnum.Excel)
-        admChangePending = False
-        MonitorForm.StatusBarPanel1.Text = ""
-        MonitorForm.Timer1.Start()
+        Try
+            MonitorForm.StatusBarPanel1.Text = "Saving Structure Usage Screen to Excel File"
+            Dim SaveFileName As String
+            Dim path As String = System.Windows.Forms.Application.ExecutablePath
+            Dim i As Integer = path.LastIndexOf("\")
+            Dim path2 As String = path.Substring(0, i + 1) + "\ADM"
+            If System.IO.Directory.Exists(path2) Then
+            Else
+                System.IO.Directory.CreateDirectory(path2)
+            End If
+            ' The stamp resolves to the second, so two saves in the same second share a file name.
+            SaveFileName = path2 + "\StructUse " + Format(Date.Now, "yyyyMMddHHmmss") + ".xls"
+            admChangePending = True
+            fg.SaveGrid(SaveFileName, FileFormatEnum.Excel)
+        Catch ex As Exception
+            ' A save that fails is logged and shown; the refresh goes on after it.
+            ExceptionLogger(ex)
+            UnExpectedError()
+        Finally
+            admChangePending = False
+            MonitorForm.StatusBarPanel1.Text = ""
+            MonitorForm.Timer1.Start()
+        End Try
     End Sub
 End Class

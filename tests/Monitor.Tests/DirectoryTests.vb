@@ -69,6 +69,12 @@ Public Class DirectoryTests
         Assert.Equal("Host is required", HostError)
         Assert.Contains("Duplicate Entry", AddEntry(Dir, "HostA", "*", "Payroll", "DBPack"))
         Assert.Equal(New String() {"HOSTA,*,PAYROLL,DBPACK"}, Entries())
+
+        ' An edit that makes an entry the same as another is refused and leaves it as it was.
+        AddEntry(Dir, "hostb", "*", "payroll", "dbpack")
+        Dir.fg.Row = RowOf(Dir, "HOSTB")
+        Assert.Contains("Duplicate Entry", WithDialogs(Sub() Click(Dir, "btnEdit"), Sub(F) Fill(F, "hosta", "*", "payroll", "dbpack")))
+        Assert.Equal(New String() {"HOSTA,*,PAYROLL,DBPACK", "HOSTB,*,PAYROLL,DBPACK"}, Entries())
         Dir.Close()
     End Sub
 

@@ -106,6 +106,16 @@ Public Class HostTests
             Threading.Thread.Sleep(1000)
         Next
         Assert.True(MonitorForm.Timer1.Enabled)
+
+        ' A save that fails (here the file names of the next seconds are taken by folders) is
+        ' shown, and the refresh goes on.
+        Dim Taken As String() = Enumerable.Range(0, 3).Select(Function(S) Application.ExecutablePath.Substring(0, Application.ExecutablePath.LastIndexOf("\") + 1) &
+                                                               "\ADM\StructPhy " & Format(Date.Now.AddSeconds(S), "yyyyMMddHHmmss") & ".xls").ToArray
+        Array.ForEach(Taken, Sub(Name) IO.Directory.CreateDirectory(Name))
+        Assert.Equal(New String() {"Monitor Error"}, WithDialogs(Sub() Click(PhyForm, "miExcel_Click")).ToArray)
+        Array.ForEach(Taken, Sub(Name) IO.Directory.Delete(Name))
+        Assert.True(MonitorForm.Timer1.Enabled)
+        Assert.False(admChangePending)
     End Sub
 
     <Fact>
