@@ -88,6 +88,7 @@ Module Globals
     Friend Param02FormCont As Boolean
     Friend Param03FormCont As Boolean
     Friend Param04FormCont As Boolean
+    Friend Param06FormCont As Boolean
 
     ''' <summary>
     ''' Parameter-file builder: frmParameter01 opens ParamOutFile, frmParameter03 sets

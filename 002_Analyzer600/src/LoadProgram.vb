@@ -257,10 +257,13 @@ Module LoadProgram
     ''' <summary>
     ''' Opens the calculator for the structure on view (frmBlocksizeSet for a set, frmBlocksizeDS
     ''' for a data set) with its record size and checks filled in. BlocksizeReturn above 0 keeps
-    ''' the menu hidden when the calculator closes, since the view stays open under it.
+    ''' the menu hidden when the calculator closes, since the view stays open under it. Nothing
+    ''' opens when the structure's statistics row is gone.
     ''' </summary>
     Friend Sub CalcShowStructure()
-        Dim dr As DataRow = ProcTable("ViewDataSet1", "@DBNbr", StatsNbr, "@StrNbr", SelectedStructNbr, "@Section", SelectedStructSection).Rows(0)
+        Dim dt As DataTable = ProcTable("ViewDataSet1", "@DBNbr", StatsNbr, "@StrNbr", SelectedStructNbr, "@Section", SelectedStructSection)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Dim dr As DataRow = dt.Rows(0)
         Dim Calc As frmBlocksizeDS
         If CStr(dr("Phy_StrType")) = "S" Then
             MainMenuForm.BlocksizeSet = New frmBlocksizeSet

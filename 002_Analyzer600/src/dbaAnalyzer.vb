@@ -58,10 +58,10 @@ Public Class dbaAnalyzer
 
     Private Sub MainMenu_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MainMenu.FormClosed
         My.Settings.Save()
-        ' Closing the main menu ends the program. End stops execution at once, so settings are
-        ' saved before it.
+        ' Closing the main menu ends the program: this window closes too, and its FormClosing
+        ' writes the dataset.
         MainMenuForm = Nothing
-        End
+        Me.Close()
     End Sub
 
     Private Sub mnuDatasetCalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDatasetCalc.Click

@@ -78,9 +78,9 @@ Public Class frmCombSnap
         Dim SelFiles() As String = Utilities.GetMultiFileNames
         If SelFiles.Length = 0 Then Exit Sub
         Dim FN As Int32
-        ' Only this selection's size is checked against MaxFiles. A selection that is too large is
-        ' rejected as a whole and nothing is added.
-        If SelFiles.Length > MaxFiles Then
+        ' The names already listed and this selection together are checked against MaxFiles. A
+        ' selection that would pass it is rejected as a whole and nothing is added.
+        If nbrFileNames + SelFiles.Length > MaxFiles Then
             MessageBox.Show("Maximum number of files that can be combined is 5")
         Else
             ' Walks the selection from last to first, so the list and FileNames get the names in
@@ -130,6 +130,9 @@ Public Class frmCombSnap
         ' Starting at -1 lets VerifyFile's first increment produce index 0 for the first section.
         Me.nbrNewFiles = -1
         Me.FirstHdr = True
+        ' Dates listed by an earlier, failed Combine are cleared, so the list index still matches
+        ' the section slots.
+        Me.lstDT.Items.Clear()
         Dim fileOK As Boolean
         Dim txtNbr As Int32
         Dim txtFileName As String
@@ -141,6 +144,8 @@ Public Class frmCombSnap
             ' from section 0.
             fileOK = VerifyFile(InputReader, txtNbr)
             If fileOK = False Then
+                Me.InputReader.Close()
+                Me.InputReader = Nothing
                 If My.Computer.FileSystem.DirectoryExists(OutFilePath) Then
                     My.Computer.FileSystem.DeleteDirectory(OutFilePath, FileIO.DeleteDirectoryOption.DeleteAllContents)
                 End If

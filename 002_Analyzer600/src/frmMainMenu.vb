@@ -837,7 +837,7 @@ Public Class frmMainMenu
 
     Private Sub Param06_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Param06.FormClosed
         Param06Form = Nothing
-        If Param03FormCont Then
+        If Param06FormCont Then
             Exit Sub
         End If
         If ParamOutFileOpened Then

@@ -19,7 +19,12 @@ Public Class frmViewDS
         Dim dr As DataRow
         Dim msgstr As String = String.Empty
 
-        dr = ProcTable("ViewDataSet1", "@DBNbr", StatsNbr, "@StrNbr", SelectedStructNbr, "@Section", SelectedStructSection).Rows(0)
+        dt = ProcTable("ViewDataSet1", "@DBNbr", StatsNbr, "@StrNbr", SelectedStructNbr, "@Section", SelectedStructSection)
+        If dt.Rows.Count = 0 Then
+            txtWarnMsg.Text = "Statistics Data Does Not Exist for this Structure"
+            Exit Sub
+        End If
+        dr = dt.Rows(0)
         txtHeading.Text = " " & CStr(dr("Phy_StrName")) & " " & DBName & " on " & HostName
         ShowLine("Name", dr("Phy_StrName"))
         ShowLine("Number", dr("Phy_StrNbr"))

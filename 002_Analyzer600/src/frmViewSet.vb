@@ -55,8 +55,12 @@ Public Class frmViewSet
         conn.Close()
         cmd = Nothing
 
-        ' Expects ViewDataSet1 to return at least one row for this structure and section; with no
-        ' rows, or after a caught query error, Rows(0) throws here.
+        ' Without a row for this structure and section, or after a caught query error, only a
+        ' warning is shown.
+        If dt1.Rows.Count = 0 Then
+            txtWarnMsg.Text = "Statistics Data Does Not Exist for this Structure"
+            Exit Sub
+        End If
         dr = dt1.Rows(0)
         typestr = "Set"
         ' Kept for the dataset lookup at the end, after dt1 has been released.

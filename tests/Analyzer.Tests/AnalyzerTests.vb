@@ -95,7 +95,8 @@ Public Class AnalyzerTests
 
     ''' <summary>
     ''' Three sections merge by block key whatever their order, under the header of the first with
-    ''' the chosen date and time; the work folder is removed.
+    ''' the chosen date and time; the work folder is removed. Three more files would pass five in
+    ''' all and are refused.
     ''' </summary>
     <Fact>
     Public Sub ThreeSnapshotsAreCombinedInKeyOrder()
@@ -109,6 +110,8 @@ Public Class AnalyzerTests
         Click(Menu, "btnChoice5")
         Dim CS As frmCombSnap = Menu.CombineSnaps
         WithDialogs(Sub() Click(CS, "cmdSelect"), Sub(F) Choose(F, Dir, "snapA.txt", "snapB.txt", "snapC.txt"))
+        Assert.Equal(3, CS.lstFiles.Items.Count)
+        Assert.Equal(": Maximum number of files that can be combined is 5", WithDialogs(Sub() Click(CS, "cmdSelect"), Sub(F) Choose(F, Dir, "snapA.txt", "snapB.txt", "snapC.txt")).Last)
         Assert.Equal(3, CS.lstFiles.Items.Count)
         Click(CS, "cmdCombine")
         CS.lstDT.SelectedItem = "2026-01-10 09:00"
@@ -124,6 +127,10 @@ Public Class AnalyzerTests
         Menu.Close()
     End Sub
 
+    ''' <summary>
+    ''' A file of another database is refused; corrected and combined again, it lists each section's
+    ''' date and time once.
+    ''' </summary>
     <Fact>
     Public Sub SnapshotsOfAnotherDatabaseAreRefused()
         FirstStart()
@@ -142,9 +149,27 @@ Public Class AnalyzerTests
         Assert.Equal("Combine Files: Files are not in the proper format, combine not possible", Seen(1))
         Assert.False(CS.lstDT.Visible)
         Assert.False(Directory.Exists(Application.StartupPath & "\tempfiles"))
-        Click(CS, "cmdBack")
+        WriteSnap(Path.Combine(Dir, "snapX.txt"), "11:00", "PRODDB", 2)
+        Click(CS, "cmdCombine")
+        Assert.Equal(2, CS.lstDT.Items.Count)
+        Click(CS, "cmdCancel")
         Assert.True(Menu.Visible)
         Menu.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Closing the main menu, the usual way to quit, closes the main window, which writes the site
+    ''' settings.
+    ''' </summary>
+    <Fact>
+    Public Sub ClosingTheMenuEndsTheProgramWithItsSettings()
+        Dim Main As New dbaAnalyzer
+        Main.Show()
+        Main.Splash.Close()
+        File.SetLastWriteTime(SiteInfoTitle, New Date(2000, 1, 1))
+        Main.MainMenu.Close()
+        Assert.True(Main.IsDisposed)
+        Assert.True(File.GetLastWriteTime(SiteInfoTitle) > New Date(2000, 1, 1))
     End Sub
 
     ''' <summary>

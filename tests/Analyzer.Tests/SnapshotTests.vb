@@ -74,12 +74,14 @@ Public Class SnapshotTests
 
     ''' <summary>
     ''' Menu, View Structure, the database and the structure: returns the menu with its view open.
+    ''' Meanwhile runs while the structure list is shown.
     ''' </summary>
-    Private Shared Function ViewStructure(ByVal DB As String, ByVal StrName As String) As frmMainMenu
+    Private Shared Function ViewStructure(ByVal DB As String, ByVal StrName As String, Optional ByVal Meanwhile As Action = Nothing) As frmMainMenu
         Dim Menu As frmMainMenu = NewMenu()
         Follow(Menu.btnView)
         SelectItem(Menu.SelectDatabase.lvDatabases, "HOSTA", DB)
         Click(Menu.SelectDatabase, "cmdContinue")
+        If Meanwhile IsNot Nothing Then Meanwhile()
         SelectItem(Menu.SelectStructure.lvStructures, If(StrName = "CUSTOMER", "1", "2"), "0", StrName)
         Click(Menu.SelectStructure, "cmdView")
         Return Menu
@@ -159,7 +161,8 @@ Public Class SnapshotTests
 
     ''' <summary>
     ''' Database List shows the database; deleting its loading snapshot removes it from the delete list
-    ''' and the set view then says its loading data, and its missing segment row, do not exist.
+    ''' and the set view then says its loading data, and its missing segment row, do not exist. With
+    ''' its statistics deleted elsewhere while the structures are listed, both views say so.
     ''' </summary>
     <Fact>
     Public Sub DeletedSnapshotIsGoneFromListsAndViews()
@@ -188,6 +191,15 @@ Public Class SnapshotTests
         Assert.Equal(-1, LoadsNbr)
         Assert.Equal({"N/A", "N/A", "Level Data Does Not Exist for this Structure" & vbCrLf & "Loading Data Does Not Exist for this Structure" & vbCrLf & "Segment Data Does Not Exist for this Structure"},
                      {Menu.ViewSet.txtLoading.Text, Menu.ViewSet.txtInUseSegs.Text, Menu.ViewSet.txtWarnMsg.Text})
+        Menu.Close()
+
+        Menu = ViewStructure("DELDB", "CUST-SET", Sub() ProcTable("DeleteSnapshot", "@SnapType", "STATS", "@DBNbr", StatsNbr))
+        Assert.Equal("Statistics Data Does Not Exist for this Structure", Menu.ViewSet.txtWarnMsg.Text)
+        Click(Menu.ViewSet, "cmdCalc")
+        Click(Menu.ViewSet, "cmdSelectStrut")
+        SelectItem(Menu.SelectStructure.lvStructures, "1", "0", "CUSTOMER")
+        Click(Menu.SelectStructure, "cmdView")
+        Assert.Equal("Statistics Data Does Not Exist for this Structure", Menu.ViewDS.txtWarnMsg.Text)
         Menu.Close()
     End Sub
 
