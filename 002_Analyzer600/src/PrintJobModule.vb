@@ -42,6 +42,7 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Print Job Find Exception - " & PrintJobName.ToString & " " & exp.ToString)
             LoginDMS("Print Job Terminated")
+            scon1.Close()
             If PrintJobRequest Then
                 ' Application.Exit does not stop this Sub, so it returns here as the message path does.
                 Application.Exit()
@@ -63,6 +64,8 @@ Module PrintJobModule
         Else
             LoginDMS("ERROR - Print Job Find Exception - " & PrintJobName.ToString)
             LoginDMS("Print Job Terminated")
+            sdr1.Close()
+            scon1.Close()
             If PrintJobRequest Then
                 Application.Exit()
                 Exit Sub
@@ -130,6 +133,7 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Print Job Find Detail Exception - " & PrintJobName.ToString & " " & exp.ToString)
             LoginDMS("Print Job Terminated")
+            scon.Close()
             If PrintJobRequest Then
                 Application.Exit()
                 Exit Sub
@@ -164,6 +168,7 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Print Job Find Multi Exception - " & PrintJobName.ToString & " " & exp.ToString)
             LoginDMS("Print Job Terminated")
+            scon.Close()
             If PrintJobRequest Then
                 Application.Exit()
                 Exit Sub
@@ -191,9 +196,8 @@ Module PrintJobModule
         drDetail = Nothing
         PJMultiDBDone = False
         ReportProgress = 0
-        ' Only the exact spelling "All" takes the multi-database path here, while
-        ' SetUpDatabaseList compares case-insensitively.
-        If pjHost = "All" Or pjDatabase = "All" Then
+        ' "All" in any case takes the multi-database path, as SetUpDatabaseList compares it.
+        If pjHost.ToUpper = "ALL" Or pjDatabase.ToUpper = "ALL" Then
             'this print job not for a single database so do multiple database preparation
             'Set up database list
             SetUpDatabaseList()
@@ -1441,7 +1445,7 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Report Module SetDefaltSnaps " & exp.ToString)
         End Try
-        If sdr.HasRows Then
+        If sdr IsNot Nothing AndAlso sdr.HasRows Then
             sdr.Read()
             StatsNbr = sdr.GetValue(0)
             ' The reader is closed before the next command on the same connection, because a
@@ -1451,7 +1455,7 @@ Module PrintJobModule
 
         Else
             StatsNbr = -1
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
         End If
         scmd = Nothing
 
@@ -1467,7 +1471,7 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Report Module SetDefaltSnaps " & exp.ToString)
         End Try
-        If sdr.HasRows Then
+        If sdr IsNot Nothing AndAlso sdr.HasRows Then
             sdr.Read()
             PopsNbr = sdr.GetValue(0)
             sdr.Close()
@@ -1475,7 +1479,7 @@ Module PrintJobModule
 
         Else
             PopsNbr = -1
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
         End If
         scmd = Nothing
 
@@ -1491,14 +1495,14 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Report Module SetDefaltSnaps " & exp.ToString)
         End Try
-        If sdr.HasRows Then
+        If sdr IsNot Nothing AndAlso sdr.HasRows Then
             sdr.Read()
             LevelsNbr = sdr.GetValue(0)
             sdr.Close()
             Utilities.GetLevelFields()
 
         Else
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
             LevelsNbr = -1
         End If
         scmd = Nothing
@@ -1515,14 +1519,14 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Report Module SetDefaltSnaps " & exp.ToString)
         End Try
-        If sdr.HasRows Then
+        If sdr IsNot Nothing AndAlso sdr.HasRows Then
             sdr.Read()
             LoadsNbr = sdr.GetValue(0)
             sdr.Close()
             Utilities.GetLoadFields()
 
         Else
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
             LoadsNbr = -1
         End If
         scmd = Nothing
@@ -1539,14 +1543,14 @@ Module PrintJobModule
         Catch exp As Exception
             LoginDMS("ERROR - Report Module SetDefaltSnaps " & exp.ToString)
         End Try
-        If sdr.HasRows Then
+        If sdr IsNot Nothing AndAlso sdr.HasRows Then
             sdr.Read()
             SegsNbr = sdr.GetValue(0)
             sdr.Close()
             Utilities.GetSegFields()
 
         Else
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
             SegsNbr = -1
         End If
         scmd = Nothing
@@ -1603,7 +1607,7 @@ Module PrintJobModule
             LoginDMS("Print Job Terminated")
         End Try
 
-        sdr.Close()
+        If sdr IsNot Nothing Then sdr.Close()
         scmd = Nothing
         scon.Close()
     End Sub

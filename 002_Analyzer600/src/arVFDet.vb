@@ -52,9 +52,14 @@ Public Class arVFDet
             End If
             dt.Load(dr)
         Catch ex As Exception
-            ' After an error the message is shown and execution continues, so dt is bound empty or
-            ' partly loaded.
+            ' After an error the message is shown and the report is cancelled as one without data.
             MessageBox.Show(ex.ToString)
+            ReportNoData = True
+            Me.Cancel()
+            Exit Sub
+        Finally
+            ' The rows are in dt, so the connection goes back to the pool on every path.
+            cn.Close()
         End Try
 
         Me.DataSource = dt

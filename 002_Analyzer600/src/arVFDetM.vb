@@ -39,6 +39,11 @@ Public Class arVFDetM
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+            ReportNoData = True
+            Me.Cancel()
+            Exit Sub
+        Finally
+            cn.Close()
         End Try
 
         Me.DataSource = dt

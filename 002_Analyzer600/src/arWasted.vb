@@ -19,8 +19,8 @@ Public Class arWasted
 
 
     Private Sub arWasted_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
-        ' The connection opened here stays open on the class field after the reader is drained
-        ' into dt.
+        ' The connection opened here is closed once the reader is drained into dt, or on the
+        ' early exits.
         cn = New SqlConnection(DBConString)
         cn.Open()
         cmd = New SqlCommand("RptWasted", cn)
@@ -42,6 +42,11 @@ Public Class arWasted
             dt.Load(dr)
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+            ReportNoData = True
+            Me.Cancel()
+            Exit Sub
+        Finally
+            cn.Close()
         End Try
         Me.DataSource = dt
         ' Any PaperSize other than "US" gets the 11.7 by 8.3 inch page size instead of letter.
@@ -73,6 +78,10 @@ Public Class arWasted
         Dim remainder As Long
         Dim minincwnd As Double
         Try
+            ' The computed columns start blank, so a row that fails part way shows no values of the
+            ' row before.
+            ctlBase.Value = "" : ctlBasesize.Value = "" : ctlIncrement.Value = ""
+            ctlIncrementsize.Value = "" : ctlMinEntries.Value = "" : ctlMinSize.Value = ""
 
             ' Both values are reset for every row; 30 can never be reached by a real waste, so the
             ' first factor always sets them.
@@ -185,7 +194,7 @@ Public Class arWasted
             End If
 
         Catch ex As Exception
-            ' On error the row is still printed with whatever values were already set.
+            ' On error the row is still printed with the values this row already set.
             LoginDMS("ERROR - " & ex.ToString)
         End Try
     End Sub

@@ -73,7 +73,8 @@ Public Class ReportTests
     ''' Records remaining are the free slots' space at the average, minimum and maximum record
     ''' size; days left divide them by the growth per day, worked out against the oldest population
     ''' snapshot within Poprptdays (30) days. A database with one population snapshot has no growth
-    ''' and no days; area and file growth come from the segments snapshots the same way.
+    ''' and no days; area and file growth come from the segments snapshots the same way. Each run
+    ''' gives its connection back to the pool.
     ''' </summary>
     <Fact>
     Public Sub VariableFormatDetailWorksOutRecordsAndDaysLeft()
@@ -86,8 +87,12 @@ Public Class ReportTests
             Assert.True(Popgrowth)
             GetAreaGrow()
             Assert.True(Areagrowth)
+            ' Each run gives its connection back, so a pool of one serves the next run.
+            DBConString = Sql.ConnectionString & ";Max Pool Size=1;Connect Timeout=3"
             Dim Rpt As New arVFDet
             Rpt.Run(False)
+            Call New arVFDet().Run(False)
+            DBConString = Sql.ConnectionString
             Assert.Equal("CUST 250 400 100 50 80 20", Values(Rpt.Field2, Rpt.Field11, Rpt.Field12, Rpt.Field13, Rpt.Field14, Rpt.Field15, Rpt.Field16))
             Assert.Equal(5.0, CDbl(Rpt.Field7.Value))
 
