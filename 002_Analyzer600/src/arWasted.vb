@@ -80,8 +80,12 @@ Public Class arWasted
         Try
             ' The computed columns start blank, so a row that fails part way shows no values of the
             ' row before.
-            ctlBase.Value = "" : ctlBasesize.Value = "" : ctlIncrement.Value = ""
-            ctlIncrementsize.Value = "" : ctlMinEntries.Value = "" : ctlMinSize.Value = ""
+            ctlBase.Value = ""
+            ctlBasesize.Value = ""
+            ctlIncrement.Value = ""
+            ctlIncrementsize.Value = ""
+            ctlMinEntries.Value = ""
+            ctlMinSize.Value = ""
 
             ' Both values are reset for every row; 30 can never be reached by a real waste, so the
             ' first factor always sets them.
