@@ -84,8 +84,9 @@ Module Globals
 #Region "Global Variables"
 
   ''' <summary>
-  ''' Set by the header routine when an extract is already in the database, checked by the entry
-  ''' routine so its records are ignored, and cleared by the trailer routine.
+  ''' Set by the header routine when an extract is already in the database or the check for it
+  ''' fails, checked by the entry routine so its records are ignored, and cleared by the trailer
+  ''' routine.
   ''' </summary>
   Friend SkipRecords As Boolean = False
   Friend CloseRpt1 As Boolean = False

@@ -123,9 +123,10 @@ Module LoadProgram
     Dim Stat As Integer = 0
     Stat = FileOpen()
 
-    ' On an open failure the routine returns before the loop, so neither CloseFiles nor the
-    ' completion callback runs.
+    ' On an open failure the user is told and the routine returns before the loop, so neither
+    ' CloseFiles nor the completion callback runs.
     If Stat = 1 Then
+      MsgBox("Unable to open " + InputFileName)
       RCode = 1
       Return RCode
     End If
@@ -133,78 +134,81 @@ Module LoadProgram
     'Initialize the Task Mix to Zero
     TaskMixNbr = 0
 
-    'Process the file until End of File
-    While InputReader.Peek <> -1
+    Try
+      'Process the file until End of File
+      While InputReader.Peek <> -1
 
-      ' Peek returns -1 at the end of the stream, so the loop stops before ReadLine could return
-      ' Nothing.
-      GetInput()
+        ' Peek returns -1 at the end of the stream, so the loop stops before ReadLine could return
+        ' Nothing.
+        GetInput()
 
-      'Test to make certain the RecordType is numeric
-      If (InputTokens(0).Length > 2) Or (IsNumeric(InputTokens(0)) = False) Then
-        ' A first token longer than two characters, or one that is not numeric, is logged and the
-        ' line is skipped. For example, "123" and "X" are rejected while "9" passes.
-        LoginDMS("RecordType Bad Line # " + RecordCount.ToString + " : " + InputLine.ToString)
-      Else
-        ' The tokens are converted from strings implicitly; a non-numeric subtype token throws
-        ' InvalidCastException, and nothing in this loop catches it.
-        RecordType = InputTokens(0)
-        RecordSubType = InputTokens(1)
+        'Test to make certain the RecordType is numeric
+        If (InputTokens(0).Length > 2) Or (IsNumeric(InputTokens(0)) = False) Then
+          ' A first token longer than two characters, or one that is not numeric, is logged and the
+          ' line is skipped. For example, "123" and "X" are rejected while "9" passes.
+          LoginDMS("RecordType Bad Line # " + RecordCount.ToString + " : " + InputLine.ToString)
+        Else
+          ' The tokens are converted from strings implicitly; a non-numeric subtype token throws
+          ' InvalidCastException, and nothing in this loop catches it.
+          RecordType = InputTokens(0)
+          RecordSubType = InputTokens(1)
 
-        ' Any unknown type or subtype pair is only logged; the line still counts toward
-        ' RecordCount but writes nothing.
-        Select Case RecordType
+          ' Any unknown type or subtype pair is only logged; the line still counts toward
+          ' RecordCount but writes nothing.
+          Select Case RecordType
 
-          Case 0      'LogRecord
-            Select Case RecordSubType
-              Case 0      'Log Header Record
-                Type_0_0()
-              Case Else
-                LoginDMS("Invalid Type 0 Record Encountered RecordSubType = " + RecordSubType.ToString)
-            End Select
+            Case 0      'LogRecord
+              Select Case RecordSubType
+                Case 0      'Log Header Record
+                  Type_0_0()
+                Case Else
+                  LoginDMS("Invalid Type 0 Record Encountered RecordSubType = " + RecordSubType.ToString)
+              End Select
 
-          Case 1      'DMS Entry Detail Records
-            Select Case RecordSubType
-              Case 35     'Access SubType
-                Type_1_35()
-              Case Else
-                LoginDMS("Invalid Type 1 Record Encountered RecordSubType = " + RecordSubType.ToString)
-            End Select
+            Case 1      'DMS Entry Detail Records
+              Select Case RecordSubType
+                Case 35     'Access SubType
+                  Type_1_35()
+                Case Else
+                  LoginDMS("Invalid Type 1 Record Encountered RecordSubType = " + RecordSubType.ToString)
+              End Select
 
-          Case 9      'End of Log
-            Select Case RecordSubType
-              Case 99     'End of File
-                Type_9_99()
-              Case Else
-                LoginDMS("Invalid Type 9 Record Encountered RecordSubType = " + RecordSubType.ToString)
-            End Select
+            Case 9      'End of Log
+              Select Case RecordSubType
+                Case 99     'End of File
+                  Type_9_99()
+                Case Else
+                  LoginDMS("Invalid Type 9 Record Encountered RecordSubType = " + RecordSubType.ToString)
+              End Select
 
-          Case Else
-            LoginDMS("Invalid Record Encountered RecordType = " + RecordType.ToString)
-        End Select
+            Case Else
+              LoginDMS("Invalid Record Encountered RecordType = " + RecordType.ToString)
+          End Select
+        End If
+
+        ' Every 1000th line lets the UI process pending messages. Together with GetInput's updates
+        ' every 100 lines, this keeps the form responsive while the loop runs on the UI thread.
+        If RecordCount Mod 1000 = 0 Then Application.DoEvents()
+      End While
+
+      Dim MsgStr As String
+      MsgStr = "Total of " + Str(RecordCount) + " Records Processed...."
+      LoginDMS(MsgStr)
+
+      ' The warning is shown once per file, after all lines are processed, and the flag is cleared
+      ' so the next file starts without it.
+      If LoadError Then
+        MsgBox("Warning or Error occurred during load, Check log")
+        LoginDMS("Contact bridaVex Support")
+        LoginDMS("Email: Support@bridavex.example")
+        LoadError = False
       End If
 
-      ' Every 1000th line lets the UI process pending messages. Together with GetInput's updates
-      ' every 100 lines, this keeps the form responsive while the loop runs on the UI thread.
-      If RecordCount Mod 1000 = 0 Then Application.DoEvents()
-    End While
-
-    Dim MsgStr As String
-    MsgStr = "Total of " + Str(RecordCount) + " Records Processed...."
-    LoginDMS(MsgStr)
-
-    ' The warning is shown once per file, after all lines are processed, and the flag is cleared
-    ' so the next file starts without it.
-    If LoadError Then
-      MsgBox("Warning or Error occurred during load, Check log")
-      LoginDMS("Contact bridaVex Support")
-      LoginDMS("Email: Support@bridavex.example")
-      LoadError = False
-    End If
-
-    ' CloseFiles also sets InputReader to Nothing, so the reader cannot be reused after this
-    ' point.
-    CloseFiles()
+    Finally
+      ' CloseFiles also sets InputReader to Nothing, so the reader cannot be reused after this
+      ' point; it runs also when a record routine throws, so the file is not left open.
+      CloseFiles()
+    End Try
 
     ' Only a single-file load gets its completion callback from this routine.
     If Not MultiFileLoad Then LoadSingleForm.LoadData_Completed()
@@ -330,8 +334,8 @@ Module LoadProgram
 
     'Initialize Log Entry fields
     LogNbr = 0
-    ' Both dates start at the same placeholder. If no entry record follows, or only one does,
-    ' LogEndDate still holds it when the trailer writes the log.
+    ' Both dates start at the same placeholder. If no entry record follows, both still hold it
+    ' when the trailer writes the log.
     LogBeginDate = New System.DateTime(1900, 1, 1, 0, 0, 1)
     LogEndDate = New System.DateTime(1900, 1, 1, 0, 0, 1)
     EntryCount = 0
@@ -419,19 +423,26 @@ Module LoadProgram
 
     Try
       MyReader0 = sqlCmd0.ExecuteReader()
-      ' On a match the routine exits at once, so SetupLists and AddLogRecord do not run and LogNbr
-      ' stays 0. Type_1_35 and Type_9_99 then act only on SkipRecords.
+      ' On a match the routine closes the reader and connection and exits, so SetupLists and
+      ' AddLogRecord do not run and LogNbr stays 0. Type_1_35 and Type_9_99 then act only on
+      ' SkipRecords.
       If MyReader0.HasRows() Then
         'Raise error message
         SkipRecords = True
         MessageBox.Show("Log Extract already entered")
         LoginDMS("Notice -- Records skipped Extract Log previous entered")
+        MyReader0.Close()
+        sqlConnection1.Close()
         Exit Sub
       Else
         SkipRecords = False
       End If
     Catch ex As Exception
+      ' A failed check cannot tell whether the log was loaded, so its records are skipped.
       MessageBox.Show(ex.ToString)
+      SkipRecords = True
+      sqlConnection1.Close()
+      Exit Sub
     End Try
     MyReader0.Close()
     sqlCmd0 = Nothing
@@ -524,14 +535,13 @@ Module LoadProgram
 
     ' EntDate supplies the month from characters 0-1, the day from 3-4 and the year from 6-9;
     ' EntTime supplies hour, minute and second from 0-1, 3-4 and 6-7. The first entry of the log
-    ' sets LogBeginDate and every later entry overwrites LogEndDate, so the end is the last entry
+    ' sets LogBeginDate and every entry overwrites LogEndDate, so the end is the last entry
     ' read, not necessarily the latest time.
     If FirstEntry Then
       FirstEntry = False
       LogBeginDate = EntryDate
-    Else
-      LogEndDate = EntryDate
     End If
+    LogEndDate = EntryDate
 
     ' Tokens 4 through 19 map to fields in a fixed order; a line with fewer than 20 tokens throws
     ' IndexOutOfRangeException here.
@@ -579,44 +589,46 @@ Module LoadProgram
 
     Dim sqlCmd4 As New SqlCommand("AddEntryRecord", sqlConnection11)
 
-    With sqlCmd4
-      .CommandType = CommandType.StoredProcedure
-      .Parameters.Add("@EntLogNbr", SqlDbType.BigInt).Value = LogNbr
-      .Parameters.Add("@EntDateTime", SqlDbType.DateTime).Value = EntryDate
-      .Parameters.Add("@EntMixNbr", SqlDbType.Int).Value = LogMix
-      .Parameters.Add("@EntStkNbr", SqlDbType.Int).Value = LogStk
-      .Parameters.Add("@EntProgNbr", SqlDbType.Int).Value = ProgNbr
-      .Parameters.Add("@EntDBNbr", SqlDbType.Int).Value = DBNbr
-      .Parameters.Add("@EntSubType", SqlDbType.Int).Value = LogRecType
-      .Parameters.Add("@EntDMSIIVerb", SqlDbType.Int).Value = LogVerb
-      .Parameters.Add("@EntResult", SqlDbType.BigInt).Value = LogResult
-      .Parameters.Add("@EntStrNbr", SqlDbType.Int).Value = LogStrNbr
-      .Parameters.Add("@EntStrName", SqlDbType.VarChar, 50).Value = LogStrName
-      .Parameters.Add("@EntRSN", SqlDbType.BigInt).Value = LogRSN
-      .Parameters.Add("@EntAFN", SqlDbType.BigInt).Value = LogAFN
-      .Parameters.Add("@EntABSN", SqlDbType.BigInt).Value = LogABSN
-      .Parameters.Add("@EntSection", SqlDbType.Int).Value = LogSection
-      .Parameters.Add("@EntRecAddr", SqlDbType.BigInt).Value = LogRecAddr
-      .Parameters.Add("@EntUsercode", SqlDbType.VarChar, 50).Value = DMSIIUserCode
-      .Parameters.Add("@EntAccesscode", SqlDbType.VarChar, 50).Value = DMSIIAccessCode
-      .Parameters.Add("@Result", SqlDbType.Int).Direction = Data.ParameterDirection.ReturnValue
-    End With
+    Try
+      With sqlCmd4
+        .CommandType = CommandType.StoredProcedure
+        .Parameters.Add("@EntLogNbr", SqlDbType.BigInt).Value = LogNbr
+        .Parameters.Add("@EntDateTime", SqlDbType.DateTime).Value = EntryDate
+        .Parameters.Add("@EntMixNbr", SqlDbType.Int).Value = LogMix
+        .Parameters.Add("@EntStkNbr", SqlDbType.Int).Value = LogStk
+        .Parameters.Add("@EntProgNbr", SqlDbType.Int).Value = ProgNbr
+        .Parameters.Add("@EntDBNbr", SqlDbType.Int).Value = DBNbr
+        .Parameters.Add("@EntSubType", SqlDbType.Int).Value = LogRecType
+        .Parameters.Add("@EntDMSIIVerb", SqlDbType.Int).Value = LogVerb
+        .Parameters.Add("@EntResult", SqlDbType.BigInt).Value = LogResult
+        .Parameters.Add("@EntStrNbr", SqlDbType.Int).Value = LogStrNbr
+        .Parameters.Add("@EntStrName", SqlDbType.VarChar, 50).Value = LogStrName
+        .Parameters.Add("@EntRSN", SqlDbType.BigInt).Value = LogRSN
+        .Parameters.Add("@EntAFN", SqlDbType.BigInt).Value = LogAFN
+        .Parameters.Add("@EntABSN", SqlDbType.BigInt).Value = LogABSN
+        .Parameters.Add("@EntSection", SqlDbType.Int).Value = LogSection
+        .Parameters.Add("@EntRecAddr", SqlDbType.BigInt).Value = LogRecAddr
+        .Parameters.Add("@EntUsercode", SqlDbType.VarChar, 50).Value = DMSIIUserCode
+        .Parameters.Add("@EntAccesscode", SqlDbType.VarChar, 50).Value = DMSIIAccessCode
+        .Parameters.Add("@Result", SqlDbType.Int).Direction = Data.ParameterDirection.ReturnValue
+      End With
 
-    Dim ReturnCode As Integer
-    Dim NumRecs As Integer
+      Dim ReturnCode As Integer
+      Dim NumRecs As Integer
 
-    NumRecs = sqlCmd4.ExecuteNonQuery()
+      NumRecs = sqlCmd4.ExecuteNonQuery()
 
-    ReturnCode = sqlCmd4.Parameters("@Result").Value
-    ' Only successful inserts are counted, so a failed insert later appears as a count mismatch at
-    ' the trailer.
-    If Not ReturnCode = 0 Then
-      LoginDMS("ERROR - Type_1_35 Add Entry Record Result = " + ReturnCode.ToString)
-    Else
-      EntryCount = EntryCount + 1
-    End If
-
-    sqlConnection11.Close()
+      ReturnCode = sqlCmd4.Parameters("@Result").Value
+      ' Only successful inserts are counted, so a failed insert later appears as a count mismatch at
+      ' the trailer.
+      If Not ReturnCode = 0 Then
+        LoginDMS("ERROR - Type_1_35 Add Entry Record Result = " + ReturnCode.ToString)
+      Else
+        EntryCount = EntryCount + 1
+      End If
+    Finally
+      sqlConnection11.Close()
+    End Try
     sqlCmd4 = Nothing
 
     sqlConnection11 = Nothing
@@ -769,7 +781,10 @@ Module LoadProgram
     Try
       MyReader = sqlCmd3.ExecuteReader()
     Catch ex As Exception
+      ' Without the host's programs the load cannot go on, as when the database list fails above.
       MessageBox.Show(ex.ToString)
+      sqlConnection5.Close()
+      Throw
     End Try
 
     Dim ProgNbr As Integer
