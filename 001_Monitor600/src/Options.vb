@@ -56,7 +56,7 @@ Friend Class Options
         ' that name already exists, so the stored Format must match the columns actually
         ' present.
         If fmt < 9008 Then
-            MessageBox.Show("Monitor file is being updated to " & CInt(9008).ToString)
+            MessageBox.Show("Monitor file is being updated to 9008")
             If fmt < 9001 Then
                 Update_9001()
                 ' The columns added just above start as DBNull. These two are given False here
@@ -80,12 +80,12 @@ Friend Class Options
             ' Set before writing so the saved file records 9008 and the next start skips the
             ' upgrade. If WriteXml throws, the row in memory already says 9008 but the file
             ' does not.
-            r("Format") = CInt(9008).ToString       ' Set the format
+            r("Format") = "9008"       ' Set the format
 
             ' WriteSchema stores the schema with the data, so the added columns and their
             ' types are kept when the file is read back.
             MyDataSet.WriteXml(DatabasesTitle, XmlWriteMode.WriteSchema)
-            MessageBox.Show("Monitor.xml format updated to " & CInt(9008).ToString, "XML Format Update")
+            MessageBox.Show("Monitor.xml format updated to 9008", "XML Format Update")
         End If
     End Sub
 

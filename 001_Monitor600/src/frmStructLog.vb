@@ -76,7 +76,7 @@ Public Class frmStructLog
         Dim Msg As String
 
         Try
-            TempStruct = DBStructures.Item(Tokens(4).ToString())
+            TempStruct = DBStructures.Item(Tokens(4))
             CurRowCount += 1
 
             ' Grows the grid when more rows arrive than were pre-sized.

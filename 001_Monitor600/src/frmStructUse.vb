@@ -74,7 +74,7 @@ Public Class frmStructUse
         Try
             ' Tokens(4) is the structure key and tokens 4 to 11 are read, so each line needs at
             ' least 12 tokens. An unknown key or non-numeric count ends in FatalErrorProcess.
-            struct = CType(DBStructures.Item(Tokens(4)), DBStructure)
+            struct = DBStructures.Item(Tokens(4))
             CurRowCount += 1
             If CurRowCount >= fg.Rows.Count Then
                 fg.Rows.Count = CurRowCount + 1
