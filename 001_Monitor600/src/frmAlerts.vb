@@ -185,8 +185,8 @@ Public Class frmAlerts
     ''' </summary>
     Private Sub btnDone_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles btnDone.LinkClicked
 
-        Dim til As Integer = 30
-        Dim tit As Integer = 10
+        Dim WarnTime As Integer = 30
+        Dim Interval As Integer = 10
 
 
         ' A blank box is not parsed, leaving the default it is saved with below (30 and 10) for
@@ -194,7 +194,7 @@ Public Class frmAlerts
         If txtWarnTime.Text <> "" Then
 
             Try
-                til = Integer.Parse(txtWarnTime.Text)
+                WarnTime = Integer.Parse(txtWarnTime.Text)
             Catch ex As Exception
                 EP.SetError(txtWarnTime, "Warning Time must be numeric")
                 Exit Sub
@@ -205,7 +205,7 @@ Public Class frmAlerts
         If txtInterval.Text <> "" Then
 
             Try
-                tit = Integer.Parse(txtInterval.Text)
+                Interval = Integer.Parse(txtInterval.Text)
             Catch ex As Exception
                 EP.SetError(txtInterval, "Interval Time must be numeric")
                 Exit Sub
@@ -215,12 +215,12 @@ Public Class frmAlerts
         End If
 
         ' With a warning time of 30 and an interval of 10 the check passes; 5 and 10 fails.
-        If til < tit Then
+        If WarnTime < Interval Then
             EP.SetError(txtWarnTime, "Warning Time must be greater than Interval Time")
         Else
             EP.SetError(txtWarnTime, "")
 
-            If tit < 1 Then
+            If Interval < 1 Then
                 EP.SetError(txtInterval, "Interval Time must be gtr than 0")
             Else
                 EP.SetError(txtInterval, "")
@@ -363,7 +363,7 @@ Public Class frmAlerts
     ''' non-numeric text or a value below 1 sets IntervalError and an error icon.
     ''' </summary>
     Private Sub txtInterval_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtInterval.Validating
-        Dim tim As Integer
+        Dim Interval As Integer
 
         IntervalError = False
 
@@ -373,7 +373,7 @@ Public Class frmAlerts
         End If
 
         Try
-            tim = Integer.Parse(txtInterval.Text)
+            Interval = Integer.Parse(txtInterval.Text)
 
         Catch ex As Exception
             EP.SetError(txtInterval, "Alert Interval Must be Numeric")
@@ -382,7 +382,7 @@ Public Class frmAlerts
 
         End Try
 
-        If tim < 1 Then
+        If Interval < 1 Then
             EP.SetError(txtInterval, "Alert Interval must be 1 or higher")
             IntervalError = True
         Else
@@ -431,7 +431,7 @@ Public Class frmAlerts
         End If
 
         Try
-            Dim tim As Integer = Integer.Parse(txtWarnTime.Text)
+            Dim WarnTime As Integer = Integer.Parse(txtWarnTime.Text)
         Catch ex As Exception
             EP.SetError(txtWarnTime, "Warn Interval must be numeric")
             WarnIntervalError = True

@@ -111,15 +111,15 @@ Public Class frmStructUse
 
     Friend Sub ProcessComplete()
         Dim RowCount As Integer
-        Dim craw As Integer
+        Dim EndRow As Integer
         Dim lraw As Integer
         Try
             RowCount = fg.Rows.Count
-            craw = CurRowCount + 1
+            EndRow = CurRowCount + 1
             lraw = RowCount
             ' Drops rows past the last filled one. With 10 structures (11 rows) and 7 usage lines,
-            ' craw is 8 and rows 8 to 10 are removed.
-            fg.Rows.RemoveRange(craw, lraw - craw)
+            ' EndRow is 8 and rows 8 to 10 are removed.
+            fg.Rows.RemoveRange(EndRow, lraw - EndRow)
             ' Sorts only when there are at least two data rows below the header.
             If fg.Rows.Count > 2 Then
                 ' Reapplies the sort last recorded by fg_AfterSort, so the user's choice survives
@@ -176,13 +176,13 @@ Public Class frmStructUse
             Dim SaveFileName As String
             Dim path As String = System.Windows.Forms.Application.ExecutablePath
             Dim i As Integer = path.LastIndexOf("\")
-            Dim path2 As String = path.Substring(0, i + 1) + "\ADM"
-            If System.IO.Directory.Exists(path2) Then
+            Dim AdmPath As String = path.Substring(0, i + 1) + "\ADM"
+            If System.IO.Directory.Exists(AdmPath) Then
             Else
-                System.IO.Directory.CreateDirectory(path2)
+                System.IO.Directory.CreateDirectory(AdmPath)
             End If
             ' The stamp resolves to the second, so two saves in the same second share a file name.
-            SaveFileName = path2 + "\StructUse " + Format(Date.Now, "yyyyMMddHHmmss") + ".xls"
+            SaveFileName = AdmPath + "\StructUse " + Format(Date.Now, "yyyyMMddHHmmss") + ".xls"
             admChangePending = True
             fg.SaveGrid(SaveFileName, FileFormatEnum.Excel)
         Catch ex As Exception
