@@ -112,14 +112,12 @@ Public Class frmStructUse
     Friend Sub ProcessComplete()
         Dim RowCount As Integer
         Dim EndRow As Integer
-        Dim lraw As Integer
         Try
             RowCount = fg.Rows.Count
             EndRow = CurRowCount + 1
-            lraw = RowCount
             ' Drops rows past the last filled one. With 10 structures (11 rows) and 7 usage lines,
             ' EndRow is 8 and rows 8 to 10 are removed.
-            fg.Rows.RemoveRange(EndRow, lraw - EndRow)
+            fg.Rows.RemoveRange(EndRow, RowCount - EndRow)
             ' Sorts only when there are at least two data rows below the header.
             If fg.Rows.Count > 2 Then
                 ' Reapplies the sort last recorded by fg_AfterSort, so the user's choice survives
