@@ -116,14 +116,14 @@ Public Class frmStructLog
     ''' </summary>
     Friend Sub ProcessComplete()
 
-        Dim CurRow As Integer
+        Dim RowCount As Integer
         Dim EndRow As Integer
 
         Try
             ' Code here to update screen display when buffer has been pumped
-            CurRow = fg.Rows.Count()
+            RowCount = fg.Rows.Count()
             EndRow = CurRowCount + 1
-            fg.Rows.RemoveRange(EndRow, CurRow - EndRow)
+            fg.Rows.RemoveRange(EndRow, RowCount - EndRow)
             ' Sorts only when there are at least two data rows.
             If fg.Rows.Count > 2 Then
                 ' Reapplies the user's last sort. fg.Sort raises AfterSort, which stores the same

@@ -134,14 +134,14 @@ Public Class frmStructPhy
     ''' </summary>
     Friend Sub ProcessComplete()
 
-        Dim CurRow As Integer
+        Dim RowCount As Integer
         Dim EndRow As Integer
 
         Try
             ' Code here to update screen display when buffer has been pumped
-            CurRow = fg.Rows.Count()
+            RowCount = fg.Rows.Count()
             EndRow = CurRowCount + 1
-            fg.Rows.RemoveRange(EndRow, CurRow - EndRow)
+            fg.Rows.RemoveRange(EndRow, RowCount - EndRow)
             ' Sorts only with two or more data rows, reapplying the user's last physical sort.
             If fg.Rows.Count > 2 Then
                 Me.SortOrder = Globals.PhySortOrder
