@@ -81,8 +81,8 @@ Public Class frmAlerts
         fg.Cols(4).Width = 60
         fg.Cols(5).Width = 60
         fg.Cols(6).Width = 60
-        fg.Cols(7).Width = 0
-        fg.Cols(7).Format = "n"
+        fg.Cols(AlertColumn).Width = 0
+        fg.Cols(AlertColumn).Format = "n"
         'Adjust Width and Heights of Grid
         fg.Rows.Count = MyDataSet.Tables("Alerts").Rows.Count + 1
         ' Counts only the rows that match the selected item, so grid rows stay packed under the
@@ -110,7 +110,7 @@ Public Class frmAlerts
                 fg.Item(RowCount + 1, 4) = MyRow.Item(8).ToString
                 fg.Item(RowCount + 1, 5) = MyRow.Item(9).ToString
                 fg.Item(RowCount + 1, 6) = MyRow.Item(10).ToString
-                fg.Item(RowCount + 1, 7) = MyRow.Item(4).ToString
+                fg.Item(RowCount + 1, AlertColumn) = MyRow.Item(4).ToString
                 RowCount += 1
             End If
 

@@ -51,9 +51,9 @@ Public Class frmTuningMain
         Me.Show()
         ' MyState holds a FormWindowState value: 0 Normal restores the saved location, 1
         ' Minimized, anything else Maximized.
-        If MyState = 0 Then
+        If MyState = FormWindowState.Normal Then
             Me.Location = MyLoc
-        ElseIf MyState = 1 Then
+        ElseIf MyState = FormWindowState.Minimized Then
             Me.WindowState = FormWindowState.Minimized
         Else
             Me.WindowState = FormWindowState.Maximized
@@ -63,9 +63,9 @@ Public Class frmTuningMain
         ' While ContinueTuning is set the menu stays hidden and Tune Database stays enabled.
         If ContinueTuning Then Exit Sub
         Me.Show()
-        If MyState = 0 Then
+        If MyState = FormWindowState.Normal Then
             Me.Location = MyLoc
-        ElseIf MyState = 1 Then
+        ElseIf MyState = FormWindowState.Minimized Then
             Me.WindowState = FormWindowState.Minimized
         Else
             Me.WindowState = FormWindowState.Maximized
@@ -76,9 +76,9 @@ Public Class frmTuningMain
 
     Private Sub Tuning01_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Tuning01.FormClosed
         Me.Show()
-        If MyState = 0 Then
+        If MyState = FormWindowState.Normal Then
             Me.Location = MyLoc
-        ElseIf MyState = 1 Then
+        ElseIf MyState = FormWindowState.Minimized Then
             Me.WindowState = FormWindowState.Minimized
         Else
             Me.WindowState = FormWindowState.Maximized
