@@ -186,7 +186,7 @@ Module Globals
 
 #End Region
 
-#Region "Reports and print jobs (issue 10)"
+#Region "Reports and print jobs"
 
     ''' <summary>
     ''' Every report Print_Report produces, as "type,subtype,class,name" with the name its log and
