@@ -159,11 +159,11 @@ Public Class frmParameter04
 
     Private Sub btnContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnContinue.Click
 
-        Dim boolean1 As Boolean
+        Dim CommandWritten As Boolean
         ' On False, a message has already been shown and nothing else changes, so the form stays
         ' open for correction.
-        boolean1 = ProcessScreen() 'if the screen processes, do some more
-        If boolean1 = False Then
+        CommandWritten = ProcessScreen() 'if the screen processes, do some more
+        If CommandWritten = False Then
             Exit Sub
         End If
 
@@ -178,9 +178,9 @@ Public Class frmParameter04
 
     Private Sub btnDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDone.Click
 
-        Dim boolean1 As Boolean
-        boolean1 = ProcessScreen()
-        If boolean1 = False Then
+        Dim CommandWritten As Boolean
+        CommandWritten = ProcessScreen()
+        If CommandWritten = False Then
             'if user chooses ok on the 'no struct list' messagebox, 
             'do not close window, return to display
             Exit Sub
