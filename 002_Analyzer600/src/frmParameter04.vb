@@ -327,12 +327,12 @@ Public Class frmParameter04
 
         Dim pstring1 As String = ""
         Dim pboolean1 As Boolean = False
-        Dim a_string As String
-        Dim pstring2 As String
-        Dim pstring3 As String
-        Dim pstring4 As String
-        Dim pstring5 As String
-        Dim pstring6 As String
+        Dim out_line As String
+        Dim dbname_string As String
+        Dim start_string As String
+        Dim incr_string As String
+        Dim stop_string As String
+        Dim command_string As String
         Dim remember_command As String
 
         ' Buffer size is checked before the Select so that nothing is written for an invalid
@@ -363,10 +363,10 @@ Public Class frmParameter04
                 ' The database name and the type list are checked before any line is written, so a
                 ' command corrected after a message is not written twice.
                 'first build database name 
-                pstring2 = txtDBName.Text.ToUpper        'forced UPPERCASE
+                dbname_string = txtDBName.Text.ToUpper        'forced UPPERCASE
 
                 ' Only this group of types rejects an empty database name.
-                If pstring2 = "" Then
+                If dbname_string = "" Then
                     'alert user they did not input a db name
                     MessageBox.Show("You must enter a Database Title")
                     Return False
@@ -424,19 +424,19 @@ Public Class frmParameter04
 
                 'then, build AT entry
                 If rbNow.Checked = True Then
-                    pstring3 = "AT NOW"
+                    start_string = "AT NOW"
                 Else
                     ' "HH:mm" is 24-hour, so a run time of 2:05 PM is written as "AT 14:05".
-                    pstring3 = "AT " & Format(dtRunTime.Value, "HH:mm")
+                    start_string = "AT " & Format(dtRunTime.Value, "HH:mm")
                 End If
 
                 'next, build TIMEINCR
                 If ckTimeIncr.Checked = True Then
                     ' The picker's clock value is used as an interval, so 01:30 is written as
                     ' "+01:30".
-                    pstring4 = "+" & Format(dtTimeIncr.Value, "HH:mm")
+                    incr_string = "+" & Format(dtTimeIncr.Value, "HH:mm")
                 Else
-                    pstring4 = ""
+                    incr_string = ""
                 End If
 
                 'next, build TIMESTOP
@@ -444,28 +444,28 @@ Public Class frmParameter04
                     If ckRelative2.Checked = True Then
                         ' With Relative ticked, the stop is written as an offset, such as "TO
                         ' +04:00". Without it, the stop is a clock time, such as "TO 04:00".
-                        pstring5 = "TO +" & Format(dtTimeStop.Value, "HH:mm")
+                        stop_string = "TO +" & Format(dtTimeStop.Value, "HH:mm")
                     Else
-                        pstring5 = "TO " & Format(dtTimeStop.Value, "HH:mm")
+                        stop_string = "TO " & Format(dtTimeStop.Value, "HH:mm")
                     End If
                 Else
-                    pstring5 = ""
+                    stop_string = ""
                 End If
 
                 ' Empty parts still get their separating spaces. With no repeat and no stop, the
                 ' line is "ANALYZE DB1 AT NOW" followed by two trailing spaces; with all parts
                 ' set, it is "ANALYZE DB1 AT 08:30 +01:00 TO +04:00".
-                a_string = ParameterType & " " & pstring2 & " " & pstring3 & " " & pstring4 & " " & pstring5
-                ParamOutFile.WriteLine(a_string)
+                out_line = ParameterType & " " & dbname_string & " " & start_string & " " & incr_string & " " & stop_string
+                ParamOutFile.WriteLine(out_line)
 
             Case "BIGBUFFER"
 
-                a_string = "BIGBUFFSIZE = "
+                out_line = "BIGBUFFSIZE = "
                 ' The buffer text is written as typed, so "0250" passes the check and is written
                 ' as "BIGBUFFSIZE = 0250".
-                a_string = a_string & txtBuffer.Text
+                out_line = out_line & txtBuffer.Text
 
-                ParamOutFile.WriteLine(a_string)
+                ParamOutFile.WriteLine(out_line)
 
             Case "OPEN", "CLOSE"              'OPEN, CLOSE
 
@@ -473,77 +473,77 @@ Public Class frmParameter04
 
                 ' The name is not checked for emptiness here, so a blank name produces a line with
                 ' two spaces after the verb.
-                pstring2 = txtDBName.Text.ToUpper       'next, build db name string
+                dbname_string = txtDBName.Text.ToUpper       'next, build db name string
 
                 'next, build AT string
                 If rbNow.Checked = True Then
-                    pstring3 = "AT NOW"
+                    start_string = "AT NOW"
                 Else
-                    pstring3 = "AT " & Format(dtRunTime.Value, "HH:mm")
+                    start_string = "AT " & Format(dtRunTime.Value, "HH:mm")
                 End If
 
-                a_string = pstring1 & " " & pstring2 & " " & pstring3
-                ParamOutFile.WriteLine(a_string)
+                out_line = pstring1 & " " & dbname_string & " " & start_string
+                ParamOutFile.WriteLine(out_line)
 
             Case "WFL", "VDBS", "DMUTIL"
 
                 pstring1 = ParameterType               'first, build verb string
 
-                pstring2 = txtDBName.Text.ToUpper        'next, build db name string
+                dbname_string = txtDBName.Text.ToUpper        'next, build db name string
 
                 'next, build the start time string
                 If rbNow.Checked = True Then
                     ' Unlike the other types, the start time has no "AT" keyword: it is written as
                     ' a bare "NOW" or a bare "HH:mm".
-                    pstring3 = "NOW"
+                    start_string = "NOW"
                 Else
-                    pstring3 = Format(dtRunTime.Value, "HH:mm")
+                    start_string = Format(dtRunTime.Value, "HH:mm")
                 End If
 
                 'next, build the TIMEINCR string
                 If ckTimeIncr.Checked = True Then
-                    pstring4 = "+" & Format(dtTimeIncr.Value, "HH:mm")
+                    incr_string = "+" & Format(dtTimeIncr.Value, "HH:mm")
                 Else
-                    pstring4 = ""
+                    incr_string = ""
                 End If
 
                 'next, build the TIMESTOP string
                 If ckTimeStop.Checked = True Then
                     If ckRelative2.Checked = True Then
-                        pstring5 = "TO +" & Format(dtTimeStop.Value, "HH:mm")
+                        stop_string = "TO +" & Format(dtTimeStop.Value, "HH:mm")
                     Else
-                        pstring5 = "TO " & Format(dtTimeStop.Value, "HH:mm")
+                        stop_string = "TO " & Format(dtTimeStop.Value, "HH:mm")
                     End If
                 Else
-                    pstring5 = ""
+                    stop_string = ""
                 End If
 
                 ' The free-text command is appended last, so it is what usually pushes the line
                 ' past 70 characters.
-                pstring6 = txtCommand.Text
+                command_string = txtCommand.Text
 
-                a_string = ParameterType & " " & pstring2 & " " & pstring3 & " " & pstring4 & " " & pstring5 & " " & pstring6
+                out_line = ParameterType & " " & dbname_string & " " & start_string & " " & incr_string & " " & stop_string & " " & command_string
 
                 ' A line of exactly 70 characters is written whole, with no continuation.
-                If a_string.Length > 70 Then
+                If out_line.Length > 70 Then
 
                     'split long lines into 70 character pieces with a continuation character
                     Dim long_string As String
 
-                    long_string = a_string
+                    long_string = out_line
                     ' Each pass writes the first 70 characters plus ContinueChar and removes those
                     ' 70. A 150-character line gives 70+cont, 70+cont, then 10. A 140-character
                     ' line gives 70+cont, then a plain 70, because the loop needs more than 70
                     ' characters remaining.
                     Do While long_string.Length > 70
-                        a_string = long_string.Substring(0, 70) & ContinueChar
-                        ParamOutFile.WriteLine(a_string)
+                        out_line = long_string.Substring(0, 70) & ContinueChar
+                        ParamOutFile.WriteLine(out_line)
                         long_string = long_string.Remove(0, 70)
                     Loop
-                    a_string = long_string
-                    ParamOutFile.WriteLine(a_string)
+                    out_line = long_string
+                    ParamOutFile.WriteLine(out_line)
                 Else
-                    ParamOutFile.WriteLine(a_string)
+                    ParamOutFile.WriteLine(out_line)
                 End If
 
 
@@ -553,13 +553,13 @@ Public Class frmParameter04
         ' After the command, the filters are reset so that they apply only to the command just
         ' written.
         If ckStrExcl.Checked = True Or ckStrIncl.Checked = True Then
-            a_string = "INCLUDE ALL"
-            ParamOutFile.WriteLine(a_string)
+            out_line = "INCLUDE ALL"
+            ParamOutFile.WriteLine(out_line)
         End If
 
         If ckTypesIncl.Checked = True Or ckTypesExcl.Checked = True Then
-            a_string = "RESTRICT NONE"
-            ParamOutFile.WriteLine(a_string)
+            out_line = "RESTRICT NONE"
+            ParamOutFile.WriteLine(out_line)
         End If
 
 
