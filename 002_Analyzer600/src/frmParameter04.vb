@@ -326,7 +326,6 @@ Public Class frmParameter04
         ProcessScreen = True
 
         Dim pstring1 As String = ""
-        Dim pboolean1 As Boolean = False
         Dim out_line As String
         Dim dbname_string As String
         Dim start_string As String
