@@ -5,7 +5,7 @@
 ''' </summary>
 Friend Class SiteInfo
 
-    Private Shared ReadOnly Property r As DataRow
+    Private Shared ReadOnly Property SiteRow As DataRow
         Get
             Return MyDataSet.Tables("SiteInfo").Rows(0)
         End Get
@@ -31,10 +31,10 @@ Friend Class SiteInfo
     ''' </summary>
     Friend Shared Property SiteName As String
         Get
-            Return r("SiteName").ToString
+            Return SiteRow("SiteName").ToString
         End Get
         Set(value As String)
-            r("SiteName") = value
+            SiteRow("SiteName") = value
         End Set
     End Property
 
@@ -43,10 +43,10 @@ Friend Class SiteInfo
     ''' </summary>
     Friend Shared Property PaperSize As String
         Get
-            Return r("PaperSize").ToString
+            Return SiteRow("PaperSize").ToString
         End Get
         Set(value As String)
-            r("PaperSize") = value
+            SiteRow("PaperSize") = value
         End Set
     End Property
 
@@ -55,10 +55,10 @@ Friend Class SiteInfo
     ''' </summary>
     Friend Shared Property EmptyReport As Boolean
         Get
-            Return CBool(r("EmptyReport"))
+            Return CBool(SiteRow("EmptyReport"))
         End Get
         Set(value As Boolean)
-            r("EmptyReport") = value
+            SiteRow("EmptyReport") = value
         End Set
     End Property
 
@@ -67,37 +67,37 @@ Friend Class SiteInfo
     ''' </summary>
     Friend Shared Property Poprptdays As Integer
         Get
-            Return CInt(r("Poprptdays"))
+            Return CInt(SiteRow("Poprptdays"))
         End Get
         Set(value As Integer)
-            r("Poprptdays") = value
+            SiteRow("Poprptdays") = value
         End Set
     End Property
 
     Friend Shared Property LeftMargin As Single
         Get
-            Return CSng(r("LeftMargin"))
+            Return CSng(SiteRow("LeftMargin"))
         End Get
         Set(value As Single)
-            r("LeftMargin") = value
+            SiteRow("LeftMargin") = value
         End Set
     End Property
 
     Friend Shared Property RightMargin As Single
         Get
-            Return CSng(r("RightMargin"))
+            Return CSng(SiteRow("RightMargin"))
         End Get
         Set(value As Single)
-            r("RightMargin") = value
+            SiteRow("RightMargin") = value
         End Set
     End Property
 
     Friend Shared Property DBConString As String
         Get
-            Return r("DBConString").ToString
+            Return SiteRow("DBConString").ToString
         End Get
         Set(value As String)
-            r("DBConString") = value
+            SiteRow("DBConString") = value
         End Set
     End Property
 
