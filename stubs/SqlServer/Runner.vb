@@ -34,14 +34,14 @@ Public Module Parser
     End Function
 
     Private Function ParseOne(t As List(Of Tok), ByRef i As Integer) As Stmt
-        Dim u As String = t(i).U
+        Dim u As String = t(i).Upper
         If u = ";" Then
             i += 1
             Return Nothing
         ElseIf u = "BEGIN" Then
             Dim b As New Stmt With {.Kind = "block", .Body = New List(Of Stmt)}
             i += 1
-            While i < t.Count AndAlso Not t(i).Iz("END")
+            While i < t.Count AndAlso Not t(i).IsWord("END")
                 Dim s As Stmt = ParseOne(t, i)
                 If s IsNot Nothing Then b.Body.Add(s)
             End While
@@ -54,7 +54,7 @@ Public Module Parser
             i = e
             If i >= t.Count Then Throw New SqlError(102, "Incorrect syntax near the end of the IF.")
             s.ThenS = ParseOne(t, i)
-            If i < t.Count AndAlso t(i).Iz("ELSE") Then
+            If i < t.Count AndAlso t(i).IsWord("ELSE") Then
                 i += 1
                 s.ElseS = ParseOne(t, i)
             End If
@@ -64,12 +64,12 @@ Public Module Parser
         Select Case u
             Case "SELECT", "INSERT", "UPDATE", "DELETE" : kind = "sql"
             Case "DECLARE", "RETURN", "USE" : kind = u.ToLowerInvariant()
-            Case "SET" : kind = If(i + 1 < t.Count AndAlso t(i + 1).K = "v"c, "set", "option")
+            Case "SET" : kind = If(i + 1 < t.Count AndAlso t(i + 1).Kind = "v"c, "set", "option")
             Case "PRINT" : kind = "noop"
-            Case Else : Throw New SqlError(102, "Incorrect syntax near '" & t(i).T & "'.")
+            Case Else : Throw New SqlError(102, "Incorrect syntax near '" & t(i).Text & "'.")
         End Select
         Dim en As Integer = EndOf(t, i)
-        If en = i + 1 AndAlso kind <> "return" Then Throw New SqlError(102, "Incorrect syntax near '" & t(i).T & "'.")
+        If en = i + 1 AndAlso kind <> "return" Then Throw New SqlError(102, "Incorrect syntax near '" & t(i).Text & "'.")
         Dim st As New Stmt With {.Kind = kind, .Toks = t.GetRange(i, en - i)}
         i = en
         Return st
@@ -77,19 +77,19 @@ Public Module Parser
 
     ''' <summary>Index of the first token after the statement that starts at s.</summary>
     Private Function EndOf(t As List(Of Tok), s As Integer) As Integer
-        Dim first As String = t(s).U
+        Dim first As String = t(s).Upper
         Dim depth As Integer = 0
         Dim caseDepth As Integer = 0
         Dim seenSet As Boolean = False
         Dim seenBody As Boolean = False
         For j As Integer = s + 1 To t.Count - 1
             Dim k As Tok = t(j)
-            If k.T = "(" Then depth += 1
-            If k.T = ")" Then depth -= 1
+            If k.Text = "(" Then depth += 1
+            If k.Text = ")" Then depth -= 1
             If depth <> 0 Then Continue For
-            If k.T = ";" Then Return j
-            If k.K <> "w"c Then Continue For
-            Dim u As String = k.U
+            If k.Text = ";" Then Return j
+            If k.Kind <> "w"c Then Continue For
+            Dim u As String = k.Upper
             If u = "CASE" Then caseDepth += 1
             If u = "END" AndAlso caseDepth > 0 Then
                 caseDepth -= 1
@@ -103,7 +103,7 @@ Public Module Parser
                     seenBody = True
                     Continue For
                 End If
-                If Array.IndexOf({"UNION", "ALL", "EXCEPT", "INTERSECT"}, t(j - 1).U) >= 0 Then Continue For
+                If Array.IndexOf({"UNION", "ALL", "EXCEPT", "INTERSECT"}, t(j - 1).Upper) >= 0 Then Continue For
             End If
             If u = "SET" AndAlso first = "UPDATE" AndAlso Not seenSet Then
                 seenSet = True
@@ -173,29 +173,29 @@ Public Class Runner
             Case "declare"
                 For Each part In SplitCommas(t, 1, t.Count)
                     Dim j As Integer = part(0)
-                    Dim name As String = t(j).T
+                    Dim name As String = t(j).Text
                     j += 1
-                    If t(j).Iz("AS") Then j += 1
-                    Dim eq As Integer = t.FindIndex(j, part(1) - j, Function(x) x.T = "=")
+                    If t(j).IsWord("AS") Then j += 1
+                    Dim eq As Integer = t.FindIndex(j, part(1) - j, Function(x) x.Text = "=")
                     Dim type As String = Join(t, j, If(eq < 0, part(1), eq)).Replace(" ", "").ToUpperInvariant()
                     Vars(name) = New VarSlot With {.Type = type}
                     If eq >= 0 Then Vars(name).Value = Coerce(Eval(t, eq + 1, part(1)), type)
                 Next
             Case "set"
-                If t.Count < 4 OrElse t(2).T <> "=" Then Throw New SqlError(102, "Incorrect syntax near '" & Join(t, 0, t.Count) & "'.")
-                Assign(t(1).T, Eval(t, 3, t.Count))
+                If t.Count < 4 OrElse t(2).Text <> "=" Then Throw New SqlError(102, "Incorrect syntax near '" & Join(t, 0, t.Count) & "'.")
+                Assign(t(1).Text, Eval(t, 3, t.Count))
                 Tr.RowCount = 1
             Case "option"
-                If t.Count > 2 AndAlso t(1).Iz("NOCOUNT") Then NoCount = t(2).Iz("ON")
+                If t.Count > 2 AndAlso t(1).IsWord("NOCOUNT") Then NoCount = t(2).IsWord("ON")
             Case "return"
                 ReturnStatus = If(t.Count > 1, CInt(If(Eval(t, 1, t.Count), 0L)), 0)
                 Returned = True
             Case "use"
-                If UseDb IsNot Nothing Then UseDb(t(1).T.Trim("[]".ToCharArray()))
+                If UseDb IsNot Nothing Then UseDb(t(1).Text.Trim("[]".ToCharArray()))
             Case "sql"
-                If t(0).Iz("SELECT") Then
-                    Dim a As Integer = If(t(1).Iz("TOP"), If(t(2).T = "(", Closing(t, 2) + 1, 3), 1)
-                    If a + 1 < t.Count AndAlso t(a).K = "v"c AndAlso t(a + 1).T = "=" Then
+                If t(0).IsWord("SELECT") Then
+                    Dim a As Integer = If(t(1).IsWord("TOP"), If(t(2).Text = "(", Closing(t, 2) + 1, 3), 1)
+                    If a + 1 < t.Count AndAlso t(a).Kind = "v"c AndAlso t(a + 1).Text = "=" Then
                         SelectAssign(t, a)
                         Return
                     End If
@@ -223,16 +223,16 @@ Public Class Runner
     Private Sub SelectAssign(t As List(Of Tok), a As Integer)
         Dim fromAt As Integer = a
         Dim depth As Integer = 0
-        While fromAt < t.Count AndAlso Not (depth = 0 AndAlso t(fromAt).Iz("FROM"))
-            If t(fromAt).T = "(" Then depth += 1
-            If t(fromAt).T = ")" Then depth -= 1
+        While fromAt < t.Count AndAlso Not (depth = 0 AndAlso t(fromAt).IsWord("FROM"))
+            If t(fromAt).Text = "(" Then depth += 1
+            If t(fromAt).Text = ")" Then depth -= 1
             fromAt += 1
         End While
         Dim names As New List(Of String)
         Dim exprs As New List(Of String)
         For Each part In SplitCommas(t, a, fromAt)
-            If t(part(0)).K <> "v"c OrElse t(part(0) + 1).T <> "=" Then Throw New SqlError(141, "A SELECT statement that assigns a value to a variable must not be combined with data-retrieval operations.")
-            names.Add(t(part(0)).T)
+            If t(part(0)).Kind <> "v"c OrElse t(part(0) + 1).Text <> "=" Then Throw New SqlError(141, "A SELECT statement that assigns a value to a variable must not be combined with data-retrieval operations.")
+            names.Add(t(part(0)).Text)
             exprs.Add(Tr.Run(t, part(0) + 2, part(1)))
         Next
         Dim sql As String = "SELECT " & String.Join(", ", exprs) & " " & Tr.Run(t, fromAt, t.Count)
@@ -252,7 +252,7 @@ Public Class Runner
     ''' <summary>Runs a SELECT / INSERT / UPDATE / DELETE and writes its rows or its row count.</summary>
     Private Sub RunSql(t As List(Of Tok))
         Dim sql As String = Tr.Run(t, 0, t.Count)
-        Dim curCmd As Integer = Array.IndexOf({"SELECT", "?", "INSERT", "DELETE", "UPDATE"}, t(0).U) + &HC1
+        Dim curCmd As Integer = Array.IndexOf({"SELECT", "?", "INSERT", "DELETE", "UPDATE"}, t(0).Upper) + &HC1
         Dim done As Byte = If(InProc, TdsWriter.DoneInProc, TdsWriter.Done)
         Using cmd As SqliteCommand = Db.Command(sql, Vars), r As SqliteDataReader = cmd.ExecuteReader()
             If r.FieldCount > 0 Then
@@ -267,7 +267,7 @@ Public Class Runner
                 Tr.RowCount = Math.Max(r.RecordsAffected, 0)
             End If
         End Using
-        If t(0).Iz("INSERT") Then
+        If t(0).IsWord("INSERT") Then
             Using cmd As SqliteCommand = Db.Command("SELECT last_insert_rowid()", Nothing)
                 Tr.Identity = cmd.ExecuteScalar()
             End Using

@@ -80,10 +80,10 @@ Public Class SqlDatabase
 
     ''' <summary>Runs CREATE TABLE / INDEX / PROCEDURE; False when the batch is none of these.</summary>
     Public Function RunDdl(t As List(Of Tok)) As Boolean
-        If t.Count < 3 OrElse Not (t(0).Iz("CREATE") OrElse t(0).Iz("ALTER")) Then Return False
+        If t.Count < 3 OrElse Not (t(0).IsWord("CREATE") OrElse t(0).IsWord("ALTER")) Then Return False
         Dim i As Integer = 1
-        While t(i).Iz("UNIQUE") OrElse t(i).Iz("CLUSTERED") OrElse t(i).Iz("NONCLUSTERED") : i += 1 : End While
-        Select Case t(i).U
+        While t(i).IsWord("UNIQUE") OrElse t(i).IsWord("CLUSTERED") OrElse t(i).IsWord("NONCLUSTERED") : i += 1 : End While
+        Select Case t(i).Upper
             Case "PROC", "PROCEDURE"
                 i += 1
                 Dim p As Proc = ParseProc(t, i)
@@ -92,8 +92,8 @@ Public Class SqlDatabase
                 i += 1
                 CreateTable(t, i)
             Case "INDEX"
-                Dim close As Integer = Closing(t, t.FindIndex(i, Function(x) x.T = "("))
-                Exec("CREATE " & If(t(1).Iz("UNIQUE"), "UNIQUE ", "") & "INDEX IF NOT EXISTS " & New Translator().Run(t, i + 1, close + 1))
+                Dim close As Integer = Closing(t, t.FindIndex(i, Function(x) x.Text = "("))
+                Exec("CREATE " & If(t(1).IsWord("UNIQUE"), "UNIQUE ", "") & "INDEX IF NOT EXISTS " & New Translator().Run(t, i + 1, close + 1))
             Case Else
                 Return False
         End Select
@@ -109,10 +109,10 @@ Public Class SqlDatabase
 
     ''' <summary>Reads a possibly qualified, bracketed object name and returns its last part.</summary>
     Private Shared Function ObjName(t As List(Of Tok), ByRef i As Integer) As String
-        Dim n As String = t(i).T.Trim("[]""".ToCharArray())
+        Dim n As String = t(i).Text.Trim("[]""".ToCharArray())
         i += 1
-        While i + 1 < t.Count AndAlso t(i).T = "."
-            n = t(i + 1).T.Trim("[]""".ToCharArray())
+        While i + 1 < t.Count AndAlso t(i).Text = "."
+            n = t(i + 1).Text.Trim("[]""".ToCharArray())
             i += 2
         End While
         Return n
@@ -130,13 +130,13 @@ Public Class SqlDatabase
         Dim tr As New Translator With {.VarType = Function(v) Nothing}
         For Each part In SplitCommas(t, i + 1, close)
             Dim a As Integer = part(0)
-            If t(a).Iz("CONSTRAINT") Then a += 2
-            If Array.IndexOf({"PRIMARY", "UNIQUE", "FOREIGN", "CHECK"}, t(a).U) >= 0 Then
-                cols.Add(String.Join(" ", t.GetRange(a, part(1) - a).Where(Function(x) Not x.Iz("CLUSTERED") AndAlso Not x.Iz("NONCLUSTERED")).Select(Function(x) x.T)))
+            If t(a).IsWord("CONSTRAINT") Then a += 2
+            If Array.IndexOf({"PRIMARY", "UNIQUE", "FOREIGN", "CHECK"}, t(a).Upper) >= 0 Then
+                cols.Add(String.Join(" ", t.GetRange(a, part(1) - a).Where(Function(x) Not x.IsWord("CLUSTERED") AndAlso Not x.IsWord("NONCLUSTERED")).Select(Function(x) x.Text)))
                 Continue For
             End If
-            Dim col As String = t(a).T.Trim("[]""".ToCharArray())
-            Dim typeEnd As Integer = If(a + 2 < part(1) AndAlso t(a + 2).T = "(", Closing(t, a + 2) + 1, a + 2)
+            Dim col As String = t(a).Text.Trim("[]""".ToCharArray())
+            Dim typeEnd As Integer = If(a + 2 < part(1) AndAlso t(a + 2).Text = "(", Closing(t, a + 2) + 1, a + 2)
             Dim type As String = Join(t, a + 1, typeEnd).Replace(" ", "").Trim("[]".ToCharArray()).ToUpperInvariant()
             ColTypes(table & "." & col) = type
             If Category(type) = "varchar" Then CharCols.Add(col)
@@ -144,19 +144,19 @@ Public Class SqlDatabase
             Dim isIdentity As Boolean = False
             Dim j As Integer = typeEnd
             While j < part(1)
-                If t(j).Iz("IDENTITY") Then
+                If t(j).IsWord("IDENTITY") Then
                     isIdentity = True
-                    If j + 1 < part(1) AndAlso t(j + 1).T = "(" Then j = Closing(t, j + 1)
-                ElseIf Not t(j).Iz("CLUSTERED") AndAlso Not t(j).Iz("NONCLUSTERED") Then
+                    If j + 1 < part(1) AndAlso t(j + 1).Text = "(" Then j = Closing(t, j + 1)
+                ElseIf Not t(j).IsWord("CLUSTERED") AndAlso Not t(j).IsWord("NONCLUSTERED") Then
                     rest.Add(t(j))
                 End If
                 j += 1
             End While
             If isIdentity Then
                 identity = col
-                cols.Add(t(a).T & " INTEGER PRIMARY KEY AUTOINCREMENT")
+                cols.Add(t(a).Text & " INTEGER PRIMARY KEY AUTOINCREMENT")
             Else
-                cols.Add(t(a).T & " " & Regex.Replace(type, "\(MAX\)", "") & " " & tr.Run(rest, 0, rest.Count) & If(Category(type) = "varchar", " COLLATE NOCASE", ""))
+                cols.Add(t(a).Text & " " & Regex.Replace(type, "\(MAX\)", "") & " " & tr.Run(rest, 0, rest.Count) & If(Category(type) = "varchar", " COLLATE NOCASE", ""))
             End If
         Next
         If identity IsNot Nothing Then
@@ -175,33 +175,33 @@ Public Class SqlDatabase
         Dim p As New Proc With {.Name = ObjName(t, i)}
         Dim asAt As Integer = i
         Dim depth As Integer = 0
-        While asAt < t.Count AndAlso Not (depth = 0 AndAlso t(asAt).Iz("AS"))
-            If t(asAt).T = "(" Then depth += 1
-            If t(asAt).T = ")" Then depth -= 1
+        While asAt < t.Count AndAlso Not (depth = 0 AndAlso t(asAt).IsWord("AS"))
+            If t(asAt).Text = "(" Then depth += 1
+            If t(asAt).Text = ")" Then depth -= 1
             asAt += 1
         End While
         If asAt >= t.Count Then Throw New SqlError(156, "Incorrect syntax: AS expected in CREATE PROCEDURE " & p.Name & ".")
         Dim a As Integer = i
         Dim b As Integer = asAt
-        If a < b AndAlso t(a).T = "(" Then
+        If a < b AndAlso t(a).Text = "(" Then
             b = Closing(t, a)
             a += 1
         End If
         For Each part In SplitCommas(t, a, b)
             Dim j As Integer = part(0)
-            If t(j).K <> "v"c Then Continue For
-            Dim pp As New ProcParam With {.Name = t(j).T}
+            If t(j).Kind <> "v"c Then Continue For
+            Dim pp As New ProcParam With {.Name = t(j).Text}
             j += 1
-            If t(j).Iz("AS") Then j += 1
-            Dim typeEnd As Integer = If(j + 1 < part(1) AndAlso t(j + 1).T = "(", Closing(t, j + 1) + 1, j + 1)
+            If t(j).IsWord("AS") Then j += 1
+            Dim typeEnd As Integer = If(j + 1 < part(1) AndAlso t(j + 1).Text = "(", Closing(t, j + 1) + 1, j + 1)
             pp.Type = Join(t, j, typeEnd).Replace(" ", "").ToUpperInvariant()
             j = typeEnd
             Dim e As Integer = part(1)
-            While e > j AndAlso (t(e - 1).Iz("OUTPUT") OrElse t(e - 1).Iz("OUT") OrElse t(e - 1).Iz("READONLY"))
-                If Not t(e - 1).Iz("READONLY") Then pp.IsOut = True
+            While e > j AndAlso (t(e - 1).IsWord("OUTPUT") OrElse t(e - 1).IsWord("OUT") OrElse t(e - 1).IsWord("READONLY"))
+                If Not t(e - 1).IsWord("READONLY") Then pp.IsOut = True
                 e -= 1
             End While
-            If j < e AndAlso t(j).T = "=" Then pp.DefaultToks = t.GetRange(j + 1, e - j - 1)
+            If j < e AndAlso t(j).Text = "=" Then pp.DefaultToks = t.GetRange(j + 1, e - j - 1)
             p.Params.Add(pp)
         Next
         p.Body = Parser.Parse(t.GetRange(asAt + 1, t.Count - asAt - 1))

@@ -5,26 +5,26 @@ Imports System.Globalization
 Imports System.Text
 Imports System.Text.RegularExpressions
 
-''' <summary>One token of T-SQL text: K is w word, v @variable, s 'string', n number, q [name], p punctuation.</summary>
+''' <summary>One token of T-SQL text: Kind is w word, v @variable, s 'string', n number, q [name], p punctuation.</summary>
 Public Class Tok
-    Public T As String
-    Public K As Char
+    Public Text As String
+    Public Kind As Char
 
     Public Sub New(text As String, kind As Char)
-        T = text
-        K = kind
+        Me.Text = text
+        Me.Kind = kind
     End Sub
 
     ''' <summary>The text in upper case, for keyword checks.</summary>
-    Public ReadOnly Property U As String
+    Public ReadOnly Property Upper As String
         Get
-            Return T.ToUpperInvariant()
+            Return Text.ToUpperInvariant()
         End Get
     End Property
 
     ''' <summary>True when this is the word w (any case).</summary>
-    Public Function Iz(w As String) As Boolean
-        Return (K = "w"c OrElse K = "p"c) AndAlso String.Equals(T, w, StringComparison.OrdinalIgnoreCase)
+    Public Function IsWord(w As String) As Boolean
+        Return (Kind = "w"c OrElse Kind = "p"c) AndAlso String.Equals(Text, w, StringComparison.OrdinalIgnoreCase)
     End Function
 End Class
 
@@ -103,8 +103,8 @@ Public Module TSql
     Public Function Closing(t As List(Of Tok), open As Integer) As Integer
         Dim depth As Integer = 0
         For i As Integer = open To t.Count - 1
-            If t(i).T = "(" Then depth += 1
-            If t(i).T = ")" Then
+            If t(i).Text = "(" Then depth += 1
+            If t(i).Text = ")" Then
                 depth -= 1
                 If depth = 0 Then Return i
             End If
@@ -118,9 +118,9 @@ Public Module TSql
         Dim depth As Integer = 0
         Dim s As Integer = a
         For i As Integer = a To b - 1
-            If t(i).T = "(" Then depth += 1
-            If t(i).T = ")" Then depth -= 1
-            If depth = 0 AndAlso t(i).T = "," Then
+            If t(i).Text = "(" Then depth += 1
+            If t(i).Text = ")" Then depth -= 1
+            If depth = 0 AndAlso t(i).Text = "," Then
                 parts.Add({s, i})
                 s = i + 1
             End If
@@ -133,7 +133,7 @@ Public Module TSql
     Public Function Join(t As List(Of Tok), a As Integer, b As Integer) As String
         Dim sb As New StringBuilder
         For i As Integer = a To b - 1
-            sb.Append(t(i).T).Append(" "c)
+            sb.Append(t(i).Text).Append(" "c)
         Next
         Return sb.ToString().Trim()
     End Function
@@ -197,8 +197,8 @@ Public Class Translator
                 If p.Key = i Then sb.Append(p.Value) : pending.Remove(p)
             Next
             Dim k As Tok = t(i)
-            Dim u As String = k.U
-            If k.K = "w"c AndAlso i + 1 < b AndAlso t(i + 1).T = "(" Then
+            Dim u As String = k.Upper
+            If k.Kind = "w"c AndAlso i + 1 < b AndAlso t(i + 1).Text = "(" Then
                 Dim f As String = Func(u, t, i + 1)
                 If f IsNot Nothing Then
                     sb.Append(f).Append(" "c)
@@ -206,33 +206,33 @@ Public Class Translator
                     Continue While
                 End If
             End If
-            If (u = "DBO" OrElse u = "[DBO]") AndAlso i + 1 < b AndAlso t(i + 1).T = "." Then
+            If (u = "DBO" OrElse u = "[DBO]") AndAlso i + 1 < b AndAlso t(i + 1).Text = "." Then
                 ' Tables live in one SQLite file per database: no schema name.
                 i += 2
                 Continue While
-            ElseIf u = "WITH" AndAlso i + 2 < b AndAlso t(i + 1).T = "(" AndAlso t(i + 2).U = "NOLOCK" Then
+            ElseIf u = "WITH" AndAlso i + 2 < b AndAlso t(i + 1).Text = "(" AndAlso t(i + 2).Upper = "NOLOCK" Then
                 i = Closing(t, i + 1) + 1
                 Continue While
-            ElseIf u = "TOP" AndAlso i > a AndAlso (t(i - 1).Iz("SELECT") OrElse t(i - 1).Iz("DISTINCT")) Then
+            ElseIf u = "TOP" AndAlso i > a AndAlso (t(i - 1).IsWord("SELECT") OrElse t(i - 1).IsWord("DISTINCT")) Then
                 ' SELECT TOP n ... becomes SELECT ... LIMIT n, at the end of this select or its parentheses.
-                Dim s As Integer = If(t(i - 1).Iz("DISTINCT"), i - 2, i - 1)
-                Dim endAt As Integer = If(s > a AndAlso t(s - 1).T = "(", Closing(t, s - 1), b)
-                Dim nEnd As Integer = If(t(i + 1).T = "(", Closing(t, i + 1) + 1, i + 2)
+                Dim s As Integer = If(t(i - 1).IsWord("DISTINCT"), i - 2, i - 1)
+                Dim endAt As Integer = If(s > a AndAlso t(s - 1).Text = "(", Closing(t, s - 1), b)
+                Dim nEnd As Integer = If(t(i + 1).Text = "(", Closing(t, i + 1) + 1, i + 2)
                 pending.Add(New KeyValuePair(Of Integer, String)(endAt, " LIMIT " & Run(t, i + 1, nEnd) & " "))
                 i = nEnd
                 Continue While
-            ElseIf u = "INSERT" AndAlso i + 1 < b AndAlso Not t(i + 1).Iz("INTO") Then
+            ElseIf u = "INSERT" AndAlso i + 1 < b AndAlso Not t(i + 1).IsWord("INTO") Then
                 sb.Append("INSERT INTO ")
-            ElseIf u = "DELETE" AndAlso i + 1 < b AndAlso Not t(i + 1).Iz("FROM") Then
+            ElseIf u = "DELETE" AndAlso i + 1 < b AndAlso Not t(i + 1).IsWord("FROM") Then
                 sb.Append("DELETE FROM ")
-            ElseIf k.K = "v"c Then
-                sb.Append(Var(k.T)).Append(" "c)
-            ElseIf k.K = "s"c AndAlso DateShapeOf(k.T) Then
-                sb.Append(DateLiteralOf(k.T)).Append(" "c)
-            ElseIf k.T = "+" AndAlso (IsText(t, i - 1, a, True) OrElse IsText(t, i + 1, b, False)) Then
+            ElseIf k.Kind = "v"c Then
+                sb.Append(Var(k.Text)).Append(" "c)
+            ElseIf k.Kind = "s"c AndAlso DateShapeOf(k.Text) Then
+                sb.Append(DateLiteralOf(k.Text)).Append(" "c)
+            ElseIf k.Text = "+" AndAlso (IsText(t, i - 1, a, True) OrElse IsText(t, i + 1, b, False)) Then
                 sb.Append("|| ")
             Else
-                sb.Append(k.T).Append(" "c)
+                sb.Append(k.Text).Append(" "c)
             End If
             i += 1
         End While
@@ -272,17 +272,17 @@ Public Class Translator
     Private Function IsText(t As List(Of Tok), j As Integer, limit As Integer, before As Boolean) As Boolean
         If (before AndAlso j < limit) OrElse (Not before AndAlso j >= limit) Then Return False
         Dim k As Tok = t(j)
-        If k.K = "s"c Then Return True
-        If k.K = "v"c Then Return Not k.T.StartsWith("@@") AndAlso Category(VarType(k.T)) = "varchar"
-        If Not before AndAlso j + 2 < limit AndAlso t(j + 1).T = "." Then k = t(j + 2)
-        If (k.K = "w"c OrElse k.K = "q"c) AndAlso IsCharColumn(k.T.Trim("[]".ToCharArray())) Then Return True
-        If Not before AndAlso k.K = "w"c AndAlso j + 1 < limit AndAlso t(j + 1).T = "(" Then Return Array.IndexOf(StringFuncs, k.U) >= 0
-        If before AndAlso k.T = ")" Then
+        If k.Kind = "s"c Then Return True
+        If k.Kind = "v"c Then Return Not k.Text.StartsWith("@@") AndAlso Category(VarType(k.Text)) = "varchar"
+        If Not before AndAlso j + 2 < limit AndAlso t(j + 1).Text = "." Then k = t(j + 2)
+        If (k.Kind = "w"c OrElse k.Kind = "q"c) AndAlso IsCharColumn(k.Text.Trim("[]".ToCharArray())) Then Return True
+        If Not before AndAlso k.Kind = "w"c AndAlso j + 1 < limit AndAlso t(j + 1).Text = "(" Then Return Array.IndexOf(StringFuncs, k.Upper) >= 0
+        If before AndAlso k.Text = ")" Then
             Dim depth As Integer = 0
             For o As Integer = j To limit Step -1
-                If t(o).T = ")" Then depth += 1
-                If t(o).T = "(" Then depth -= 1
-                If depth = 0 Then Return o > limit AndAlso Array.IndexOf(StringFuncs, t(o - 1).U) >= 0
+                If t(o).Text = ")" Then depth += 1
+                If t(o).Text = "(" Then depth -= 1
+                If depth = 0 Then Return o > limit AndAlso Array.IndexOf(StringFuncs, t(o - 1).Upper) >= 0
             Next
         End If
         Return False
@@ -314,23 +314,23 @@ Public Class Translator
             Case "YEAR", "MONTH", "DAY"
                 Return Part(name, arg(0))
             Case "DATEPART"
-                Return Part(t(args(0)(0)).U, arg(1))
+                Return Part(t(args(0)(0)).Upper, arg(1))
             Case "CONVERT"
                 Return CastTo(Join(t, args(0)(0), args(0)(1)), t, args(1))
             Case "CAST"
                 Dim asAt As Integer = -1
                 Dim depth As Integer = 0
                 For j As Integer = open + 1 To close - 1
-                    If t(j).T = "(" Then depth += 1
-                    If t(j).T = ")" Then depth -= 1
-                    If depth = 0 AndAlso t(j).Iz("AS") Then asAt = j
+                    If t(j).Text = "(" Then depth += 1
+                    If t(j).Text = ")" Then depth -= 1
+                    If depth = 0 AndAlso t(j).IsWord("AS") Then asAt = j
                 Next
                 If asAt < 0 Then Throw New SqlError(102, "Incorrect syntax near 'CAST'.")
                 Return CastTo(Join(t, asAt + 1, close), t, {open + 1, asAt})
             Case "DATEDIFF"
                 Dim a1 As String = arg(1)
                 Dim b1 As String = arg(2)
-                Select Case Unit(t(args(0)(0)).U)
+                Select Case Unit(t(args(0)(0)).Upper)
                     Case "year" : Return "(" & Part("YEAR", b1) & " - " & Part("YEAR", a1) & ")"
                     Case "month" : Return "((" & Part("YEAR", b1) & " - " & Part("YEAR", a1) & ") * 12 + " & Part("MONTH", b1) & " - " & Part("MONTH", a1) & ")"
                     ' DATEDIFF counts the boundaries crossed: compare both dates cut down to the unit.
@@ -340,12 +340,12 @@ Public Class Translator
                     Case "second" : Return Span("%Y-%m-%d %H:%M:%S", a1, b1, 86400)
                 End Select
             Case "DATEADD"
-                Dim u As String = Unit(t(args(0)(0)).U)
+                Dim u As String = Unit(t(args(0)(0)).Upper)
                 If u <> "" Then Return "strftime('%Y-%m-%d %H:%M:%f', " & arg(2) & ", " & arg(1) & " || ' " & u & "s')"
             Case Else
                 Return Nothing
         End Select
-        Throw New SqlError(155, "'" & t(args(0)(0)).T & "' is not a recognized " & name.ToLowerInvariant() & " option.")
+        Throw New SqlError(155, "'" & t(args(0)(0)).Text & "' is not a recognized " & name.ToLowerInvariant() & " option.")
     End Function
 
     Private Shared Function Unit(p As String) As String
@@ -381,7 +381,7 @@ Public Class Translator
                 Return "CAST(" & Run(t, r(0), r(1)) & " AS TEXT)"
             Case "datetime"
                 ' CONVERT(DATETIME, 'yyyy-MM-dd HH:mm:ss', 102): a literal becomes the stored layout.
-                If r(1) = r(0) + 1 AndAlso t(r(0)).K = "s"c Then Return DateLiteralOf(t(r(0)).T)
+                If r(1) = r(0) + 1 AndAlso t(r(0)).Kind = "s"c Then Return DateLiteralOf(t(r(0)).Text)
                 Return "strftime('%Y-%m-%d %H:%M:%f', " & Run(t, r(0), r(1)) & ")"
         End Select
         Throw New SqlError(243, "Type " & typeName & " is not a defined system type.")
