@@ -158,18 +158,18 @@ Public Class Runner
     Public Sub Exec(list As List(Of Stmt))
         For Each s As Stmt In list
             If Returned Then Exit For
-            Exec1(s)
+            ExecOne(s)
         Next
     End Sub
 
-    Private Sub Exec1(s As Stmt)
+    Private Sub ExecOne(s As Stmt)
         If s Is Nothing Then Return
         Dim t As List(Of Tok) = s.Toks
         Select Case s.Kind
             Case "block"
                 Exec(s.Body)
             Case "if"
-                If CLng(If(Eval(Tokens("CASE WHEN " & Join(t, 0, t.Count) & " THEN 1 ELSE 0 END"), 0, -1), 0L)) = 1 Then Exec1(s.ThenS) Else Exec1(s.ElseS)
+                If CLng(If(Eval(Tokens("CASE WHEN " & Join(t, 0, t.Count) & " THEN 1 ELSE 0 END"), 0, -1), 0L)) = 1 Then ExecOne(s.ThenS) Else ExecOne(s.ElseS)
             Case "declare"
                 For Each part In SplitCommas(t, 1, t.Count)
                     Dim j As Integer = part(0)
