@@ -353,8 +353,8 @@ Module LoadProgram
     Dim LogMODNbr As Integer
     Dim LogVersion As String
     Dim LogPriority As Integer
-    Dim Timestr As String
-    Dim UTCoffset As String
+    Dim HdrDate As String
+    Dim HdrTime As String
     Dim LogUSerName As String
 
     LogMix = InputTokens(2)
@@ -368,19 +368,19 @@ Module LoadProgram
     LogVersion = InputTokens(4) + "." + InputTokens(5) + "." + InputTokens(6)
     LogPriority = InputTokens(7)
     HostName = InputTokens(8)
-    Timestr = InputTokens(9)
-    UTCoffset = InputTokens(10)
+    HdrDate = InputTokens(9)
+    HdrTime = InputTokens(10)
 
-    ' Timestr supplies the month from characters 0-1, the day from 2-3 and the year from 4-7.
-    ' UTCoffset supplies the hour, minute and second from characters 0-1, 3-4 and 6-7, with one
+    ' HdrDate supplies the month from characters 0-1, the day from 2-3 and the year from 4-7.
+    ' HdrTime supplies the hour, minute and second from characters 0-1, 3-4 and 6-7, with one
     ' separator between each, so it provides the time of day. An out-of-range part throws
     ' ArgumentOutOfRangeException, which is not caught here.
-    Dim Log_DateTime As New System.DateTime(Timestr.Substring(4, 4),            'Year
-                                            Timestr.Substring(0, 2),            'Month
-                                            Timestr.Substring(2, 2),            'Day
-                                            UTCoffset.Substring(0, 2),          'Hour
-                                            UTCoffset.Substring(3, 2),          'Minute
-                                            UTCoffset.Substring(6, 2))          'Second
+    Dim Log_DateTime As New System.DateTime(HdrDate.Substring(4, 4),            'Year
+                                            HdrDate.Substring(0, 2),            'Month
+                                            HdrDate.Substring(2, 2),            'Day
+                                            HdrTime.Substring(0, 2),            'Hour
+                                            HdrTime.Substring(3, 2),            'Minute
+                                            HdrTime.Substring(6, 2))            'Second
 
     LogUSerName = InputTokens(11)
 
