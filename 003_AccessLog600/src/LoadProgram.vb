@@ -355,7 +355,7 @@ Module LoadProgram
     Dim LogPriority As Integer
     Dim HdrDate As String
     Dim HdrTime As String
-    Dim LogUSerName As String
+    Dim LogUserName As String
 
     LogMix = InputTokens(2)
     LogStk = InputTokens(3)
@@ -382,7 +382,7 @@ Module LoadProgram
                                             HdrTime.Substring(3, 2),            'Minute
                                             HdrTime.Substring(6, 2))            'Second
 
-    LogUSerName = InputTokens(11)
+    LogUserName = InputTokens(11)
 
 
     Dim LogDateString As String
@@ -464,7 +464,7 @@ Module LoadProgram
       .Parameters.Add("@LogStkNbr", SqlDbType.Int).Value = LogStk
       .Parameters.Add("@LogVersion", SqlDbType.VarChar, 50).Value = LogVersion
       .Parameters.Add("@LogPriority", SqlDbType.Int).Value = LogPriority
-      .Parameters.Add("@LogName", SqlDbType.VarChar, 256).Value = LogUSerName
+      .Parameters.Add("@LogName", SqlDbType.VarChar, 256).Value = LogUserName
       .Parameters.Add("@LogNbr", SqlDbType.BigInt).Direction = Data.ParameterDirection.Output
       .Parameters.Add("@Result", SqlDbType.Int).Direction = ParameterDirection.ReturnValue
     End With
