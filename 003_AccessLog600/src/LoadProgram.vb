@@ -658,19 +658,19 @@ Module LoadProgram
       Exit Sub
     End If
 
-    ' This local hides the module-level RecordCount, so the trailer's count leaves the lines-read
-    ' total unchanged.
-    Dim RecordCount As Long
+    ' The trailer's count is kept in a local of its own, so the lines-read total RecordCount stays
+    ' unchanged.
+    Dim LogCount As Long
 
     'Get the Count of Log Entry Detail Records
-    RecordCount = InputTokens(2)
+    LogCount = InputTokens(2)
 
     ' A mismatch is only reported, and UpdateLogRecord stores the trailer's count rather than
     ' EntryCount. For example, a trailer of 500 with 498 stored entries shows the message and
     ' writes 500.
-    If Not EntryCount = RecordCount Then
+    If Not EntryCount = LogCount Then
       MessageBox.Show("Count and Entry number are not equal" + ChrW(13) + ChrW(10) +
-                      "Log Count = " + RecordCount.ToString + " Entry Count = " + EntryCount.ToString)
+                      "Log Count = " + LogCount.ToString + " Entry Count = " + EntryCount.ToString)
     End If
 
     Dim sqlConnection12 As New SqlConnection(DBConString)
@@ -683,7 +683,7 @@ Module LoadProgram
       .Parameters.Add("@LogNbr", SqlDbType.BigInt).Value = LogNbr
       .Parameters.Add("@LogBeginDateTime", SqlDbType.DateTime).Value = LogBeginDate
       .Parameters.Add("@LogEndDateTime", SqlDbType.DateTime).Value = LogEndDate
-      .Parameters.Add("@LogCount", SqlDbType.BigInt).Value = RecordCount
+      .Parameters.Add("@LogCount", SqlDbType.BigInt).Value = LogCount
       .Parameters.Add("@Result", SqlDbType.Int).Direction = Data.ParameterDirection.ReturnValue
     End With
 
