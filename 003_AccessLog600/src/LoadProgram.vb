@@ -270,7 +270,7 @@ Module LoadProgram
   Public Sub GetInput()
 
     Dim InputComma As Char = ","c
-    Dim FileRecNbr As Long
+    Dim FilePosition As Long
     Dim NbrOfInput As Integer
 
     Try
@@ -299,13 +299,13 @@ Module LoadProgram
       ' line just read.
       If NbrOfInput = 0 Then
 
-        FileRecNbr = InputReader.BaseStream.Position
+        FilePosition = InputReader.BaseStream.Position
 
         If MultiFileLoad Then
-          LoadMultipleForm.LoadData_Status(FileRecNbr)
+          LoadMultipleForm.LoadData_Status(FilePosition)
           Application.DoEvents()
         Else
-          LoadSingleForm.LoadData_Status(FileRecNbr)
+          LoadSingleForm.LoadData_Status(FilePosition)
         End If
 
       End If

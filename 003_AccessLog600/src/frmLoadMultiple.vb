@@ -56,8 +56,8 @@ Public Class frmLoadMultiple
         ProgressBar1.Value = 0
     End Sub
 
-    Friend Sub LoadData_Status(ByVal FileRecNbr As Long)
-        ProgressBar1.Value = CInt(FileRecNbr \ BarScale)
+    Friend Sub LoadData_Status(ByVal FilePosition As Long)
+        ProgressBar1.Value = CInt(FilePosition \ BarScale)
     End Sub
 
     Private Sub btnReturn_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles btnReturn.LinkClicked

@@ -32,8 +32,8 @@ Public Class frmLoadSingle
     ''' The loader passes the reader's byte position, which never passes the file's length. The bar
     ''' is painted at once, because the single-file loop lets messages through only every 1000 lines.
     ''' </summary>
-    Friend Sub LoadData_Status(ByVal FileRecNbr As Long)
-        ProgressBar1.Value = CInt(FileRecNbr \ BarScale)
+    Friend Sub LoadData_Status(ByVal FilePosition As Long)
+        ProgressBar1.Value = CInt(FilePosition \ BarScale)
         ProgressBar1.Update()
     End Sub
 
