@@ -669,7 +669,7 @@ Module LoadProgram
     ' EntryCount. For example, a trailer of 500 with 498 stored entries shows the message and
     ' writes 500.
     If Not EntryCount = LogCount Then
-      MessageBox.Show("Count and Entry number are not equal" + ChrW(13) + ChrW(10) +
+      MessageBox.Show("Count and Entry number are not equal" + vbCrLf +
                       "Log Count = " + LogCount.ToString + " Entry Count = " + EntryCount.ToString)
     End If
 

@@ -184,9 +184,9 @@ Public Class frmQryRpt3
         QryRpt1Form.Close()
         QryRpt2Form.Close()
         QryReportsForm.Show()
-        If QryReportsForm.RptState = 0 Then
+        If QryReportsForm.RptState = FormWindowState.Normal Then
             QryReportsForm.Location = QryReportsForm.RptLoc
-        ElseIf QryReportsForm.RptState = 1 Then
+        ElseIf QryReportsForm.RptState = FormWindowState.Minimized Then
             QryReportsForm.WindowState = FormWindowState.Minimized
         Else
             QryReportsForm.WindowState = FormWindowState.Maximized
