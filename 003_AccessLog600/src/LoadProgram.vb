@@ -146,7 +146,7 @@ Module LoadProgram
         If (InputTokens(0).Length > 2) Or (IsNumeric(InputTokens(0)) = False) Then
           ' A first token longer than two characters, or one that is not numeric, is logged and the
           ' line is skipped. For example, "123" and "X" are rejected while "9" passes.
-          LoginDMS("RecordType Bad Line # " + RecordCount.ToString + " : " + InputLine.ToString)
+          LoginDMS("RecordType Bad Line # " + RecordCount.ToString + " : " + InputLine)
         Else
           ' The tokens are converted from strings implicitly; a non-numeric subtype token throws
           ' InvalidCastException, and nothing in this loop catches it.

@@ -45,7 +45,7 @@ Public Class frmLoadMultiple
             LoginDMS("Loading " + InputFileName)
             ProcessInput()
             ProgressBar1.Value = ProgressBar1.Maximum
-            lblStatus.Text = CStr(i + 1) & " of " & CStr(ListBox1.Items.Count) & " files loaded"
+            lblStatus.Text = (i + 1) & " of " & ListBox1.Items.Count & " files loaded"
         Next
         MultiFileLoad = False
     End Sub
