@@ -191,9 +191,7 @@ Module LoadProgram
         If RecordCount Mod 1000 = 0 Then Application.DoEvents()
       End While
 
-      Dim MsgStr As String
-      MsgStr = "Total of " + Str(RecordCount) + " Records Processed...."
-      LoginDMS(MsgStr)
+      LoginDMS("Total of " + Str(RecordCount) + " Records Processed....")
 
       ' The warning is shown once per file, after all lines are processed, and the flag is cleared
       ' so the next file starts without it.
@@ -563,11 +561,6 @@ Module LoadProgram
     DMSIIAccessCode = InputTokens(19)
 
     'Get the Program and Database Number lists
-    Dim ProgName As String
-    ProgName = LogPrgName
-
-    Dim DBName As String
-    DBName = LogDBName
 
     'check if the program name exists if not create
     'Add the program number to the program long name record
@@ -575,13 +568,13 @@ Module LoadProgram
 
     ' Each lookup checks the cached list first and calls a stored procedure only for a name not
     ' yet seen on this host.
-    ProgNbr = GetProgNumber(ProgName)
+    ProgNbr = GetProgNumber(LogPrgName)
 
     'check if the database name exists if not create
     'Add the database number to the database long name record
     Dim DBNbr As Integer
 
-    DBNbr = GetDBNumber(DBName)
+    DBNbr = GetDBNumber(LogDBName)
 
     ' A new connection is opened and closed for every entry record.
     Dim sqlConnection11 As New SqlConnection(DBConString)
