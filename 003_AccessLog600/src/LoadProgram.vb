@@ -146,7 +146,7 @@ Module LoadProgram
         If (InputTokens(0).Length > 2) Or (IsNumeric(InputTokens(0)) = False) Then
           ' A first token longer than two characters, or one that is not numeric, is logged and the
           ' line is skipped. For example, "123" and "X" are rejected while "9" passes.
-          LoginDMS("RecordType Bad Line # " + RecordCount.ToString + " : " + InputLine.ToString)
+          LoginDMS("RecordType Bad Line # " + RecordCount.ToString + " : " + InputLine)
         Else
           ' The tokens are converted from strings implicitly; a non-numeric subtype token throws
           ' InvalidCastException, and nothing in this loop catches it.
@@ -191,9 +191,7 @@ Module LoadProgram
         If RecordCount Mod 1000 = 0 Then Application.DoEvents()
       End While
 
-      Dim MsgStr As String
-      MsgStr = "Total of " + Str(RecordCount) + " Records Processed...."
-      LoginDMS(MsgStr)
+      LoginDMS("Total of " + Str(RecordCount) + " Records Processed....")
 
       ' The warning is shown once per file, after all lines are processed, and the flag is cleared
       ' so the next file starts without it.
@@ -270,7 +268,7 @@ Module LoadProgram
   Public Sub GetInput()
 
     Dim InputComma As Char = ","c
-    Dim FileRecNbr As Long
+    Dim FilePosition As Long
     Dim NbrOfInput As Integer
 
     Try
@@ -299,13 +297,13 @@ Module LoadProgram
       ' line just read.
       If NbrOfInput = 0 Then
 
-        FileRecNbr = InputReader.BaseStream.Position
+        FilePosition = InputReader.BaseStream.Position
 
         If MultiFileLoad Then
-          LoadMultipleForm.LoadData_Status(FileRecNbr)
+          LoadMultipleForm.LoadData_Status(FilePosition)
           Application.DoEvents()
         Else
-          LoadSingleForm.LoadData_Status(FileRecNbr)
+          LoadSingleForm.LoadData_Status(FilePosition)
         End If
 
       End If
@@ -353,9 +351,9 @@ Module LoadProgram
     Dim LogMODNbr As Integer
     Dim LogVersion As String
     Dim LogPriority As Integer
-    Dim Timestr As String
-    Dim UTCoffset As String
-    Dim LogUSerName As String
+    Dim HdrDate As String
+    Dim HdrTime As String
+    Dim LogUserName As String
 
     LogMix = InputTokens(2)
     LogStk = InputTokens(3)
@@ -368,21 +366,21 @@ Module LoadProgram
     LogVersion = InputTokens(4) + "." + InputTokens(5) + "." + InputTokens(6)
     LogPriority = InputTokens(7)
     HostName = InputTokens(8)
-    Timestr = InputTokens(9)
-    UTCoffset = InputTokens(10)
+    HdrDate = InputTokens(9)
+    HdrTime = InputTokens(10)
 
-    ' Timestr supplies the month from characters 0-1, the day from 2-3 and the year from 4-7.
-    ' UTCoffset supplies the hour, minute and second from characters 0-1, 3-4 and 6-7, with one
+    ' HdrDate supplies the month from characters 0-1, the day from 2-3 and the year from 4-7.
+    ' HdrTime supplies the hour, minute and second from characters 0-1, 3-4 and 6-7, with one
     ' separator between each, so it provides the time of day. An out-of-range part throws
     ' ArgumentOutOfRangeException, which is not caught here.
-    Dim Log_DateTime As New System.DateTime(Timestr.Substring(4, 4),            'Year
-                                            Timestr.Substring(0, 2),            'Month
-                                            Timestr.Substring(2, 2),            'Day
-                                            UTCoffset.Substring(0, 2),          'Hour
-                                            UTCoffset.Substring(3, 2),          'Minute
-                                            UTCoffset.Substring(6, 2))          'Second
+    Dim Log_DateTime As New System.DateTime(HdrDate.Substring(4, 4),            'Year
+                                            HdrDate.Substring(0, 2),            'Month
+                                            HdrDate.Substring(2, 2),            'Day
+                                            HdrTime.Substring(0, 2),            'Hour
+                                            HdrTime.Substring(3, 2),            'Minute
+                                            HdrTime.Substring(6, 2))            'Second
 
-    LogUSerName = InputTokens(11)
+    LogUserName = InputTokens(11)
 
 
     Dim LogDateString As String
@@ -464,7 +462,7 @@ Module LoadProgram
       .Parameters.Add("@LogStkNbr", SqlDbType.Int).Value = LogStk
       .Parameters.Add("@LogVersion", SqlDbType.VarChar, 50).Value = LogVersion
       .Parameters.Add("@LogPriority", SqlDbType.Int).Value = LogPriority
-      .Parameters.Add("@LogName", SqlDbType.VarChar, 256).Value = LogUSerName
+      .Parameters.Add("@LogName", SqlDbType.VarChar, 256).Value = LogUserName
       .Parameters.Add("@LogNbr", SqlDbType.BigInt).Direction = Data.ParameterDirection.Output
       .Parameters.Add("@Result", SqlDbType.Int).Direction = ParameterDirection.ReturnValue
     End With
@@ -563,11 +561,6 @@ Module LoadProgram
     DMSIIAccessCode = InputTokens(19)
 
     'Get the Program and Database Number lists
-    Dim ProgName As String
-    ProgName = LogPrgName
-
-    Dim DBName As String
-    DBName = LogDBName
 
     'check if the program name exists if not create
     'Add the program number to the program long name record
@@ -575,13 +568,13 @@ Module LoadProgram
 
     ' Each lookup checks the cached list first and calls a stored procedure only for a name not
     ' yet seen on this host.
-    ProgNbr = GetProgNumber(ProgName)
+    ProgNbr = GetProgNumber(LogPrgName)
 
     'check if the database name exists if not create
     'Add the database number to the database long name record
     Dim DBNbr As Integer
 
-    DBNbr = GetDBNumber(DBName)
+    DBNbr = GetDBNumber(LogDBName)
 
     ' A new connection is opened and closed for every entry record.
     Dim sqlConnection11 As New SqlConnection(DBConString)
@@ -658,19 +651,19 @@ Module LoadProgram
       Exit Sub
     End If
 
-    ' This local hides the module-level RecordCount, so the trailer's count leaves the lines-read
-    ' total unchanged.
-    Dim RecordCount As Long
+    ' The trailer's count is kept in a local of its own, so the lines-read total RecordCount stays
+    ' unchanged.
+    Dim LogCount As Long
 
     'Get the Count of Log Entry Detail Records
-    RecordCount = InputTokens(2)
+    LogCount = InputTokens(2)
 
     ' A mismatch is only reported, and UpdateLogRecord stores the trailer's count rather than
     ' EntryCount. For example, a trailer of 500 with 498 stored entries shows the message and
     ' writes 500.
-    If Not EntryCount = RecordCount Then
-      MessageBox.Show("Count and Entry number are not equal" + ChrW(13) + ChrW(10) +
-                      "Log Count = " + RecordCount.ToString + " Entry Count = " + EntryCount.ToString)
+    If Not EntryCount = LogCount Then
+      MessageBox.Show("Count and Entry number are not equal" + vbCrLf +
+                      "Log Count = " + LogCount.ToString + " Entry Count = " + EntryCount.ToString)
     End If
 
     Dim sqlConnection12 As New SqlConnection(DBConString)
@@ -683,7 +676,7 @@ Module LoadProgram
       .Parameters.Add("@LogNbr", SqlDbType.BigInt).Value = LogNbr
       .Parameters.Add("@LogBeginDateTime", SqlDbType.DateTime).Value = LogBeginDate
       .Parameters.Add("@LogEndDateTime", SqlDbType.DateTime).Value = LogEndDate
-      .Parameters.Add("@LogCount", SqlDbType.BigInt).Value = RecordCount
+      .Parameters.Add("@LogCount", SqlDbType.BigInt).Value = LogCount
       .Parameters.Add("@Result", SqlDbType.Int).Direction = Data.ParameterDirection.ReturnValue
     End With
 
